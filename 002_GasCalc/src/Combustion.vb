@@ -255,7 +255,7 @@ Friend Class Combustion
     ''' runs, so an index outside 0 to 9 throws IndexOutOfRangeException even when an error code is
     ''' set.
     ''' </summary>
-    ReadOnly Property Prop_Res9(i As Integer)
+    ReadOnly Property Prop_Res9(i As Integer) Implements ICombustion.Prop_Res9
         Get
             Return ErrorMessage.MessageToCell(_Res9(i), Exhaust_ErrNo)
         End Get

@@ -229,7 +229,7 @@ Friend Class Compress
     ''' Indices 1 to 5 address the native results, and index 0 is the padding. This throws while
     ''' _Comp_A_Res5 is Nothing, which is the case until calc_Comp_A has run.
     ''' </summary>
-    Public ReadOnly Property comp5_A(i As Integer)
+    Public ReadOnly Property comp5_A(i As Integer) Implements ICompress.comp5_A
         Get
             Return ErrorMessage.MessageToCell(_Comp_A_Res5(i), Comp_A_ErrNo)
         End Get

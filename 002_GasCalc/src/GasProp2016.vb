@@ -48,7 +48,7 @@ End Interface
 <FileIOPermissionAttribute(SecurityAction.Assert, Unrestricted:=True)> _
 <SecurityPermission(SecurityAction.Assert, Unrestricted:=True)> _
 Class GasProp2016
-    Implements IGasProp2016
+    Implements IGasProp2016, IGasProp
     ''' <summary>
     ''' Runs once, before the first instance is made, so the library is loaded before any PInvoke
     ''' call.
@@ -117,7 +117,7 @@ Class GasProp2016
 
     Private x_conv As IGan
 
-    Public ReadOnly Property ConvertedGan() As IGan Implements IGasProp2016.ConvertedGan
+    Public ReadOnly Property ConvertedGan() As IGan Implements IGasProp2016.ConvertedGan, IGasProp.ConvertedGan
         Get
             Return x_conv
         End Get
@@ -145,7 +145,7 @@ Class GasProp2016
     Private err_W_N As Integer
 
     ' Public
-    Public Sub Calc_GasProp2016(ByVal gan As Object, ByVal t1 As Double, ByVal t2 As Double, ByVal p2 As Double, ByVal check As Short) Implements IGasProp2016.Calc_GasProp2016
+    Public Sub Calc_GasProp2016(ByVal gan As Object, ByVal t1 As Double, ByVal t2 As Double, ByVal p2 As Double, ByVal check As Short) Implements IGasProp2016.Calc_GasProp2016, IGasProp.Calc_GasProp
 
         ' Any object that is not an IGan, including Nothing, is rejected before any state changes.
         Dim My_gan As IGan = TryCast(gan, IGan)
@@ -231,7 +231,7 @@ Class GasProp2016
 
     End Sub ' End Sub Calc 
 
-    Public Sub Calc_GasProp2016_Var(ByVal gan As Object, ByVal t1 As Double, ByVal t2 As Double, ByVal p2 As Double, ByVal check As Short) Implements IGasProp2016.Calc_GasProp2016_Var
+    Public Sub Calc_GasProp2016_Var(ByVal gan As Object, ByVal t1 As Double, ByVal t2 As Double, ByVal p2 As Double, ByVal check As Short) Implements IGasProp2016.Calc_GasProp2016_Var, IGasProp.Calc_GasProp_Var
 
         ' pn is in kilopascal, Tn is 15 °C in kelvin, and Ru is the molar gas constant in
         ' J/(mol·K).
@@ -598,92 +598,92 @@ Class GasProp2016
     ''' <summary>
     ''' Each property pairs its value with its code, so a cell shows either the number or the error.
     ''' </summary>
-    Public ReadOnly Property Z() As Object Implements IGasProp2016.Z
+    Public ReadOnly Property Z() As Object Implements IGasProp2016.Z, IGasProp.Z
         Get
             Return ErrorMessage.MessageToCell(var_Z, CShort(err_Z))
         End Get
     End Property
-    Public ReadOnly Property M() As Object Implements IGasProp2016.M
+    Public ReadOnly Property M() As Object Implements IGasProp2016.M, IGasProp.M
         Get
             Return ErrorMessage.MessageToCell(var_M, CShort(err_M))
         End Get
     End Property
-    Public ReadOnly Property Hc_o_G() As Object Implements IGasProp2016.Hc_o_G
+    Public ReadOnly Property Hc_o_G() As Object Implements IGasProp2016.Hc_o_G, IGasProp.Hc_o_G
         Get
             Return ErrorMessage.MessageToCell(var_Hc_o_G, CShort(err_Hc_o_G))
         End Get
     End Property
-    Public ReadOnly Property Hc_o_N() As Object Implements IGasProp2016.Hc_o_N
+    Public ReadOnly Property Hc_o_N() As Object Implements IGasProp2016.Hc_o_N, IGasProp.Hc_o_N
         Get
             Return ErrorMessage.MessageToCell(var_Hc_o_N, CShort(err_Hc_o_N))
         End Get
     End Property
-    Public ReadOnly Property Hm_o_G() As Object Implements IGasProp2016.Hm_o_G
+    Public ReadOnly Property Hm_o_G() As Object Implements IGasProp2016.Hm_o_G, IGasProp.Hm_o_G
         Get
             Return ErrorMessage.MessageToCell(var_Hm_o_G, CShort(err_Hm_o_G))
         End Get
     End Property
-    Public ReadOnly Property Hm_o_N() As Object Implements IGasProp2016.Hm_o_N
+    Public ReadOnly Property Hm_o_N() As Object Implements IGasProp2016.Hm_o_N, IGasProp.Hm_o_N
         Get
             Return ErrorMessage.MessageToCell(var_Hm_o_N, CShort(err_Hm_o_N))
         End Get
     End Property
-    Public ReadOnly Property Hv_o_G() As Object Implements IGasProp2016.Hv_o_G
+    Public ReadOnly Property Hv_o_G() As Object Implements IGasProp2016.Hv_o_G, IGasProp.Hv_o_G
         Get
             Return ErrorMessage.MessageToCell(var_Hv_o_G, CShort(err_Hv_o_G))
         End Get
     End Property
-    Public ReadOnly Property Hv_o_N() As Object Implements IGasProp2016.Hv_o_N
+    Public ReadOnly Property Hv_o_N() As Object Implements IGasProp2016.Hv_o_N, IGasProp.Hv_o_N
         Get
             Return ErrorMessage.MessageToCell(var_Hv_o_N, CShort(err_Hv_o_N))
         End Get
     End Property
-    Public ReadOnly Property Hv_G() As Object Implements IGasProp2016.Hv_G
+    Public ReadOnly Property Hv_G() As Object Implements IGasProp2016.Hv_G, IGasProp.Hv_G
         Get
             Return ErrorMessage.MessageToCell(var_Hv_G, CShort(err_Hv_G))
         End Get
     End Property
-    Public ReadOnly Property Hv_N() As Object Implements IGasProp2016.Hv_N
+    Public ReadOnly Property Hv_N() As Object Implements IGasProp2016.Hv_N, IGasProp.Hv_N
         Get
             Return ErrorMessage.MessageToCell(var_Hv_N, CShort(err_Hv_N))
         End Get
     End Property
-    Public ReadOnly Property G_o() As Object Implements IGasProp2016.G_o
+    Public ReadOnly Property G_o() As Object Implements IGasProp2016.G_o, IGasProp.G_o
         Get
             Return ErrorMessage.MessageToCell(var_G_o, CShort(err_G_o))
         End Get
     End Property
-    Public ReadOnly Property D_o() As Object Implements IGasProp2016.D_o
+    Public ReadOnly Property D_o() As Object Implements IGasProp2016.D_o, IGasProp.D_o
         Get
             Return ErrorMessage.MessageToCell(var_D_o, CShort(err_D_o))
         End Get
     End Property
-    Public ReadOnly Property W_o_G() As Object Implements IGasProp2016.W_o_G
+    Public ReadOnly Property W_o_G() As Object Implements IGasProp2016.W_o_G, IGasProp.W_o_G
         Get
             Return ErrorMessage.MessageToCell(var_W_o_G, CShort(err_W_o_G))
         End Get
     End Property
-    Public ReadOnly Property W_o_N() As Object Implements IGasProp2016.W_o_N
+    Public ReadOnly Property W_o_N() As Object Implements IGasProp2016.W_o_N, IGasProp.W_o_N
         Get
             Return ErrorMessage.MessageToCell(var_W_o_N, CShort(err_W_o_N))
         End Get
     End Property
-    Public ReadOnly Property G() As Object Implements IGasProp2016.G
+    Public ReadOnly Property G() As Object Implements IGasProp2016.G, IGasProp.G
         Get
             Return ErrorMessage.MessageToCell(var_G, CShort(err_G))
         End Get
     End Property
-    Public ReadOnly Property D() As Object Implements IGasProp2016.D
+    Public ReadOnly Property D() As Object Implements IGasProp2016.D, IGasProp.D
         Get
             Return ErrorMessage.MessageToCell(var_D, CShort(err_D))
         End Get
     End Property
-    Public ReadOnly Property W_G() As Object Implements IGasProp2016.W_G
+    Public ReadOnly Property W_G() As Object Implements IGasProp2016.W_G, IGasProp.W_G
         Get
             Return ErrorMessage.MessageToCell(var_W_G, CShort(err_W_G))
         End Get
     End Property
-    Public ReadOnly Property W_N() As Object Implements IGasProp2016.W_N
+    Public ReadOnly Property W_N() As Object Implements IGasProp2016.W_N, IGasProp.W_N
         Get
             Return ErrorMessage.MessageToCell(var_W_N, CShort(err_W_N))
         End Get
@@ -711,6 +711,39 @@ Class GasProp2016
             Case Else
                 Return False
         End Select
+    End Function
+
+    ''' <summary>
+    ''' The composition converters of IGasProp, computed by the native x58 routines of Mod_Gasprop1995.dll.
+    ''' </summary>
+    Public Function X58_vol_x58_mol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_vol_x58_mol
+        Return ConvertX58(AddressOf GasProp1995.vX58_vol_x58_mol, gan, check)
+    End Function
+    Public Function X58_mas_x58_mol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_mas_x58_mol
+        Return ConvertX58(AddressOf GasProp1995.vX58_mas_x58_mol, gan, check)
+    End Function
+    Public Function X58_mol_x58_vol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_mol_x58_vol
+        Return ConvertX58(AddressOf GasProp1995.vX58_mol_x58_vol, gan, check)
+    End Function
+    Public Function X58_mol_c58_vol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_mol_c58_vol
+        Return ConvertX58(AddressOf GasProp1995.vX58_mol_c58_vol, gan, check)
+    End Function
+    Public Function X58_mol_x58_mas(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_mol_x58_mas
+        Return ConvertX58(AddressOf GasProp1995.vX58_mol_x58_mas, gan, check)
+    End Function
+    Public Function X58_mol_c58_mas(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_mol_c58_mas
+        Return ConvertX58(AddressOf GasProp1995.vX58_mol_c58_mas, gan, check)
+    End Function
+
+    Private Delegate Sub X58Converter(ByVal x() As Double, ByVal y() As Double, ByRef check As Short, ByRef Err As Short)
+
+    Private Function ConvertX58(converter As X58Converter, ByVal gan As Object, ByVal check As Short) As IGan
+        Dim xi = TryCast(gan, IGan)
+        If xi Is Nothing Then Throw New ArgumentException("Gan must be a IGan and not null!", "gan")
+        Dim y(57) As Double
+        Dim err As Short
+        converter(HelperFunctions.DropFirstElemet(xi.ToArray), y, check, err)
+        Return m_Application.CreateGanFromComponents(HelperFunctions.InsertFirstElement(0.0, y))
     End Function
 
 End Class

@@ -905,7 +905,7 @@ Class Gerg2008
     Private _Main_g_conv21 As Double() = New Double(21) {}
     Private _Main_Err11 As Short() = New Short(11) {}
 
-    Public ReadOnly Property Prop11(i As Integer) As Object
+    Public ReadOnly Property Prop11(i As Integer) As Object Implements IGerg2008.Prop11
         Get
             ' Pairs the value with the error code at the same index. i runs 1 to 11, and index
             ' 0 is the padding entry. Results reflect only the most recent Calc call on this

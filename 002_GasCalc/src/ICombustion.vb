@@ -110,4 +110,5 @@ Public Interface ICombustion
     ''' </summary>
     ReadOnly Property ConvertedGan() As IGan
 
+    ReadOnly Property Prop_Res9(i As Integer) As Object
 End Interface

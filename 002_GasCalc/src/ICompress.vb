@@ -102,4 +102,5 @@ Public Interface ICompress
     ''' returns the converted Gan (21 Components)
     ''' </summary>
     ReadOnly Property ConvertedGan() As IGan
+    ReadOnly Property comp5_A(i As Integer) As Object
 End Interface

@@ -166,4 +166,5 @@ Public Interface IGerg2008
 
     ReadOnly Property Phase_gan_x21conv() As IGan
 
+    ReadOnly Property Prop11(i As Integer) As Object
 End Interface

@@ -60,4 +60,8 @@ Public Interface ILicenseHandler
 
     Sub FormLicense()
 
+    ReadOnly Property VerificationState As VerificationState
+
+    ReadOnly Property Lic_DocumentationFiles As LicenseState
+
 End Interface

@@ -83,4 +83,5 @@ Public Interface IOrifice
     ''' </summary>
     ReadOnly Property ConvertedGan() As IGan
 
+    ReadOnly Property Prop18(i As Integer) As Object
 End Interface

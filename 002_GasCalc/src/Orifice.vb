@@ -80,7 +80,7 @@
     ''' Valid indices are 0..18 once calc_Orifice has run. Before that _Res18 is Nothing and any
     ''' read throws. Every value carries the same error number.
     ''' </summary>
-    Public ReadOnly Property Prop18(ByVal i As Integer) As Object
+    Public ReadOnly Property Prop18(ByVal i As Integer) As Object Implements IOrifice.Prop18
         Get
             Return ErrorMessage.MessageToCell(_Res18(i), Orifice_ErrNo)
         End Get

@@ -16,4 +16,8 @@ Public Enum VerificationState
     SoftwareNotLicensed
     NOTValid
     Valid
+    ''' <summary>
+    ''' A valid key without an expiry date is loaded.
+    ''' </summary>
+    NoDateTest
 End Enum
