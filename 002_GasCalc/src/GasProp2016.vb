@@ -250,19 +250,26 @@ Class GasProp2016
         'gan Konvertiert
         x_conv = GetGan(x) 'gas
 
-        'Molmasse
-        PInvoke.Prop_M(x, var_M, err_M)
-        'GWo
-        PInvoke.Prop_Hc_o_G(x, 15, var_Hc_o_G, err_Hc_o_G)
-        'GWu
-        PInvoke.Prop_Hc_o_N(x, 15, var_Hc_o_N, err_Hc_o_N)
-        'Kompressibilität bei 15 °C
-        PInvoke.Prop_Z(x, 15, pn, var_Z, err_Z)
-        ' These codes are converted before the range checks, which may overwrite all of them.
-        err_M = ConvertError(err_M)
-        err_Z = ConvertError(err_Z)
-        err_Hc_o_G = ConvertError(err_Hc_o_G)
-        err_Hc_o_N = ConvertError(err_Hc_o_N)
+        ' As in Calc_GasProp2016, no native call without a licence. Codes left by an earlier call
+        ' are cleared first, since only four of them are recomputed here.
+        If Licensed(My_gan) Then
+            SetAllErros(0)
+            'Molmasse
+            PInvoke.Prop_M(x, var_M, err_M)
+            'GWo
+            PInvoke.Prop_Hc_o_G(x, 15, var_Hc_o_G, err_Hc_o_G)
+            'GWu
+            PInvoke.Prop_Hc_o_N(x, 15, var_Hc_o_N, err_Hc_o_N)
+            'Kompressibilität bei 15 °C
+            PInvoke.Prop_Z(x, 15, pn, var_Z, err_Z)
+            ' These codes are converted before the range checks, which may overwrite all of them.
+            err_M = ConvertError(err_M)
+            err_Z = ConvertError(err_Z)
+            err_Hc_o_G = ConvertError(err_Hc_o_G)
+            err_Hc_o_N = ConvertError(err_Hc_o_N)
+        Else ' not licensed
+            SetAllErros(1)
+        End If
 
 
         p2 = p2 * 1000.0#   'Umrechnung in Pa

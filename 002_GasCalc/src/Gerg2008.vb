@@ -294,6 +294,7 @@ Class Gerg2008
         Else
             ' The native routine is not called, so res and g_conv21 stay at 0.
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         ' The native result and error arrays start at index 0. A leading 0 is inserted so that
@@ -344,6 +345,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         _Main_res11 = HelperFunctions.InsertFirstElement(0.0, res)
@@ -385,6 +387,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         _Main_res11 = HelperFunctions.InsertFirstElement(0.0, res)
@@ -427,6 +430,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         _Main_res11 = HelperFunctions.InsertFirstElement(0.0, res)
@@ -468,6 +472,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         _Main_res11 = HelperFunctions.InsertFirstElement(0.0, res)
@@ -509,6 +514,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         _Main_res11 = HelperFunctions.InsertFirstElement(0.0, res)
@@ -552,6 +558,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         _Main_res11 = HelperFunctions.InsertFirstElement(0.0, res)
@@ -593,6 +600,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         _Main_res11 = HelperFunctions.InsertFirstElement(0.0, res)
@@ -634,6 +642,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         _Main_res11 = HelperFunctions.InsertFirstElement(0.0, res)
@@ -674,6 +683,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         _Main_res11 = HelperFunctions.InsertFirstElement(0.0, res)
@@ -713,6 +723,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         _Main_res11 = HelperFunctions.InsertFirstElement(0.0, res)
@@ -755,6 +766,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err = _Main_Err11
         End If
 
         _Main_res11 = HelperFunctions.InsertFirstElement(0.0, res)
@@ -864,6 +876,7 @@ Class Gerg2008
 
         Else
             SetAllErrorsToNoLicense()
+            Err8 = _Phase_Err8
         End If
 
         ' Res8 and Err8 have 8 elements each and become 9 with the leading entry, so Dew_T is

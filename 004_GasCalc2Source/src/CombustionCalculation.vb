@@ -1,4 +1,4 @@
-Imports GasCalc2.ClsMultiLanguage
+Imports GasCalc2.Source.ClsMultiLanguage
 Imports System.Globalization
 Imports System.Threading
 

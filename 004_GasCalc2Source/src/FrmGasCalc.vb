@@ -287,7 +287,7 @@ Public Class FrmGasCalc
     Private Sub NewAnalysis()
         ' Editing the gas list requires at least a Full licence on the highest module state.
         ' Otherwise only the limited-functions notice is shown.
-        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Full) Then
+        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Valid) Then
             Dim NewGan As New FrmNeuEditCopy(Me, New ClsFunktionsUebersicht)
             NewGan.Text = ClsMultiLanguage.getItemNameFor("FrmGasCalc_Menu_GanNew")
             NewGan.ShowDialog()
@@ -299,7 +299,7 @@ Public Class FrmGasCalc
 
     End Sub
     Private Sub Edit()
-        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Full) Then
+        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Valid) Then
             If Not clsGasAnalysis.CurrentGas Is Nothing Then
                 ' This is the same dialog as Copy, opened on the current gas with the last
                 ' argument True.
@@ -315,7 +315,7 @@ Public Class FrmGasCalc
 
     End Sub
     Private Sub Copy()
-        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Full) Then
+        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Valid) Then
             If Not clsGasAnalysis.CurrentGas Is Nothing Then
                 Dim NewGan As New FrmNeuEditCopy(Me, New ClsFunktionsUebersicht, clsGasAnalysis.CurrentGas, False)
                 NewGan.Text = ClsMultiLanguage.getItemNameFor("FrmGasCalc_Menu_GanCopy")
@@ -330,7 +330,7 @@ Public Class FrmGasCalc
     End Sub
     Private Sub Delete()
 
-        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Full) Then
+        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Valid) Then
             If Not clsGasAnalysis.CurrentGas Is Nothing Then
                 Dim currentGasRow As GasAnalysis.GasRow = clsGasAnalysis.CurrentGas
                 If currentGasRow IsNot Nothing Then
@@ -358,7 +358,7 @@ Public Class FrmGasCalc
 
     End Sub
     Private Sub LoadFile()
-        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Full) Then
+        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Valid) Then
             If Not clsGasAnalysis.HasChanges OrElse AskToContinue() Then
                 Dim myFD As New OpenFileDialog With {
                     .Multiselect = False,
@@ -380,7 +380,7 @@ Public Class FrmGasCalc
 
     End Sub
     Private Sub SaveFile()
-        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Full) Then
+        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Valid) Then
             Try
                 clsGasAnalysis.SaveFile(ClsSettings.CurrentOpenFileName)
                 wLoadGANListe()
@@ -402,7 +402,7 @@ Public Class FrmGasCalc
 
     End Sub
     Private Sub SaveFileAs()
-        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Full) Then
+        If CInt(App.LicenseHandler.MaximumModuleState) >= CInt(GasCalc.LicenseState.Valid) Then
             Dim mySFD As New SaveFileDialog
             mySFD.Filter = "XML Gas Analysis|*.xga"
             mySFD.FileName = ClsSettings.CurrentOpenFileName
@@ -604,12 +604,12 @@ Public Class FrmGasCalc
         ' The handler is called once right away so panel 3 shows the file opened from the command
         ' line, or "New File".
         AddHandler ClsSettings.PropertyChanged, AddressOf Me.FileChanged
-        FileChanged(Nothing, New ComponentModel.PropertyChangedEventArgs("CurrentOpenFileName"))
+        FileChanged(Nothing, New System.ComponentModel.PropertyChangedEventArgs("CurrentOpenFileName"))
     End Sub
     Private Sub wSetStatusBarText(ByVal text As String)
         Me.MyStatusBar.Panels(0).Text = text
     End Sub
-    Private Sub FileChanged(sender As Object, e As ComponentModel.PropertyChangedEventArgs)
+    Private Sub FileChanged(sender As Object, e As System.ComponentModel.PropertyChangedEventArgs)
         ' Changes to other settings are ignored.
         If e.PropertyName = "CurrentOpenFileName" Then
             If String.IsNullOrEmpty(ClsSettings.CurrentOpenFileName) Then

@@ -146,7 +146,7 @@ Friend Class FrmLiterature
 
         ' Set only in Load, so lic stays False until the form has loaded; until then License
         ' entries show the notice instead of opening.
-        Me.lic = (FrmGasCalc.App.LicenseHandler.Lic_DocumentationFiles <> LicStates.Missing)
+        Me.lic = (FrmGasCalc.App.LicenseHandler.Lic_DocumentationFiles <> GasCalc.LicenseState.None)
 
     End Sub
 

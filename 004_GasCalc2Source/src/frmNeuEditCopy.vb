@@ -85,7 +85,7 @@ Public Class FrmNeuEditCopy
 
     Private Sub init()
         'zu Beginn generierung eines clsdb Objektes
-        myObjDB = New ClsDB
+        myObjDB = New ClsDB("")
 
         'initialisierung des Grid
         Call initDataGridView1New()
