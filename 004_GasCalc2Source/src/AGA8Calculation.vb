@@ -1,0 +1,111 @@
+Imports System.Threading
+Imports GasCalc
+
+''' <summary>
+''' AGA8 properties of FrmGasCalc.App.Aga8 for the gas analysis at p and T.
+''' </summary>
+Public Class AGA8Calculation
+    Implements IGanCalculation
+
+    Private _InputGan As IGan
+    Private WithEvents _InputP As LocalizedArgument = New LocalizedArgument("Report_UserInput_Pressure", 6)
+    Private WithEvents _InputT As LocalizedArgument = New LocalizedArgument("Report_UserInput_Temperature", 280)
+    Private WithEvents _InputCheck As DropDownInputArgument = New DropDownInputArgument("InputArgument_ApplicationRange", "", "", 2, _
+                                                                                           {New KeyValuePair(Of Object, String)(0, "InputArgument_ApplicationRange_0"), _
+                                                                                           New KeyValuePair(Of Object, String)(1, "InputArgument_ApplicationRange_1"), _
+                                                                                           New KeyValuePair(Of Object, String)(2, "InputArgument_ApplicationRange_2")})
+    ''' <summary>
+    ''' Must stay below the inputs, because field initializers run in declaration order. The same
+    ''' holds for _Output below its outputs.
+    ''' </summary>
+    Private _Inputs() As CalculationArgument = {_InputP, _InputT, _InputCheck}
+
+    Private _OutputGan As IGan
+    Private _OutputGanFilter As IGan = FrmGasCalc.App.CreateGanFromComponents(New Double() {0, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, _
+                    1, 1, 1, 1, 1, 1, 1, 1, 1, 1})
+
+    Private _OutputZ As LocalizedArgument = New LocalizedArgument("AGA8_Z")
+    Private _OutputK As LocalizedArgument = New LocalizedArgument("AGA8_K")
+    Private _OutputRho As LocalizedArgument = New LocalizedArgument("AGA8_Rho")
+    Private _Outputu As LocalizedArgument = New LocalizedArgument("AGA8_u")
+    Private _Outputh As LocalizedArgument = New LocalizedArgument("AGA8_h")
+    Private _Outputs As LocalizedArgument = New LocalizedArgument("AGA8_s")
+    Private _Outputcv As LocalizedArgument = New LocalizedArgument("AGA8_cv")
+    Private _Outputcp As LocalizedArgument = New LocalizedArgument("AGA8_cp")
+    Private _Outputcp0 As LocalizedArgument = New LocalizedArgument("AGA8_cp0")
+    Private _Outputw As LocalizedArgument = New LocalizedArgument("AGA8_w")
+    Private _Outputkappa As LocalizedArgument = New LocalizedArgument("AGA8_kappa")
+    Private _OutputJThom As LocalizedArgument = New LocalizedArgument("AGA8_JThom")
+    Private _Output() As LocalizedArgument = {_OutputZ, _OutputK, _OutputRho, _Outputu, _Outputh, _Outputs, _Outputcv, _Outputcp, _Outputcp0, _Outputw, _Outputkappa, _OutputJThom}
+
+    Private Sub InputValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _InputP.ValueChanged, _InputT.ValueChanged, _InputCheck.ValueChanged
+        StartCalculation()
+    End Sub
+
+    Private Sub Calc(ByVal state As Object)
+        ' The lock covers the call and the reads, so results from two queued runs cannot mix.
+        SyncLock FrmGasCalc.App.Aga8
+            If _InputGan IsNot Nothing Then
+                FrmGasCalc.App.Aga8.Calc_AGA8(_InputGan, _InputP.Value, _InputT.Value, _InputCheck.Value)
+                _OutputZ.Value = FrmGasCalc.App.Aga8.Z
+                _OutputK.Value = FrmGasCalc.App.Aga8.K
+                _OutputRho.Value = FrmGasCalc.App.Aga8.Rho
+                _Outputu.Value = FrmGasCalc.App.Aga8.u
+                _Outputh.Value = FrmGasCalc.App.Aga8.h
+                _Outputs.Value = FrmGasCalc.App.Aga8.s
+                _Outputcv.Value = FrmGasCalc.App.Aga8.cv
+                _Outputcp.Value = FrmGasCalc.App.Aga8.cp
+                _Outputcp0.Value = FrmGasCalc.App.Aga8.cp0
+                _Outputw.Value = FrmGasCalc.App.Aga8.w
+                _Outputkappa.Value = FrmGasCalc.App.Aga8.kappa
+                _OutputJThom.Value = FrmGasCalc.App.Aga8.JThom
+                _OutputGan = FrmGasCalc.App.Aga8.ConvertedGan
+            End If
+            ' Raised on a thread-pool thread inside the lock, so UI handlers must marshal.
+            RaiseEvent CalculationFinished(Me, New EventArgs)
+        End SyncLock
+    End Sub
+
+    Public ReadOnly Property Description As String Implements ICalculation.Description
+        Get
+            Return ClsMultiLanguage.getItemNameFor("CalcNameFull_CalcAga8")
+        End Get
+    End Property
+    Public ReadOnly Property ShowModuleNameInOutputTable As Boolean Implements ICalculation.ShowModuleNameInOutputTable
+        Get
+            Return False
+        End Get
+    End Property
+    Public Property InputGan As IGan Implements IGanCalculation.InputGan
+        Get
+            Return _InputGan
+        End Get
+        Set(value As IGan)
+            _InputGan = value
+        End Set
+    End Property
+    Public ReadOnly Property InputArguments() As ICollection(Of CalculationArgument) Implements ICalculation.InputArguments
+        Get
+            Return _Inputs
+        End Get
+    End Property
+    Public ReadOnly Property OutputArguments() As ICollection(Of LocalizedArgument) Implements ICalculation.OutputArguments
+        Get
+            Return _Output
+        End Get
+    End Property
+    Public ReadOnly Property OutputGanFilter As IGan Implements IGanCalculation.OutputGanFilter
+        Get
+            Return _OutputGanFilter
+        End Get
+    End Property
+    Public ReadOnly Property OutputGan As IGan Implements IGanCalculation.OutputGan
+        Get
+            Return _OutputGan
+        End Get
+    End Property
+    Public Sub StartCalculation() Implements ICalculation.StartCalculation
+        ThreadPool.QueueUserWorkItem(New WaitCallback(AddressOf Calc))
+    End Sub
+    Public Event CalculationFinished(ByVal sender As Object, ByVal e As EventArgs) Implements ICalculation.CalculationFinished
+End Class
