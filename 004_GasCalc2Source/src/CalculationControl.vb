@@ -357,7 +357,8 @@ Public Class CalculationControl
                 w += c.Width + 1
             End If
         Next
-        Me.dgvOutputArgumentsColumnParameter.Width = dgvOutputArguments.ClientSize.Width - w
+        ' Mono's grid refuses a width below MinimumWidth where .NET's raises it to MinimumWidth.
+        Me.dgvOutputArgumentsColumnParameter.Width = Math.Max(dgvOutputArguments.ClientSize.Width - w, Me.dgvOutputArgumentsColumnParameter.MinimumWidth)
         ' Below 64 px it falls back to its content width, and the grid may scroll.
         If Me.dgvOutputArgumentsColumnParameter.Width < 64 Then
             Me.dgvOutputArgumentsColumnParameter.Width = Me.dgvOutputArgumentsColumnParameter.GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True)
@@ -387,7 +388,7 @@ Public Class CalculationControl
                 If c.Width > -1 Then
                     Me.dgvOutputTable.Columns(index).Width = c.Width
                 Else
-                    Me.dgvOutputTable.Columns(index).Width = CInt(remainWidth * c.Width / prozSum)
+                    Me.dgvOutputTable.Columns(index).Width = Math.Max(CInt(remainWidth * c.Width / prozSum), Me.dgvOutputTable.Columns(index).MinimumWidth)
                 End If
                 index += 1
             Next
