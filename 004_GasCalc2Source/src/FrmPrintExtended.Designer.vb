@@ -148,7 +148,7 @@ Partial Class FrmPrintExtended
         '
         'ColumnUnit
         '
-        Me.ColumnUnit.DataPropertyName = "Unit"
+        Me.ColumnUnit.DataPropertyName = "DisplayUnit"
         DataGridViewCellStyle6.BackColor = System.Drawing.Color.Silver
         Me.ColumnUnit.DefaultCellStyle = DataGridViewCellStyle6
         Me.ColumnUnit.HeaderText = "[Unit]"

@@ -93,9 +93,9 @@ Public Class ReportFrame
                 Return "GasCalc2.Source.ReportWithoutGan.rdlc"
             ElseIf CalculationDiagram IsNot Nothing Then
                 Return "GasCalc2.Source.ReportWithGanWithDiagram.rdlc"
-            ElseIf CalculationTable IsNot Nothing AndAlso CalculationTable.TableOutput.Columns.Count = 5 Then
+            ElseIf CalculationTable?.TableOutput?.Columns.Count = 5 Then
                 Return "GasCalc2.Source.ReportWithGanWithTable5.rdlc"
-            ElseIf CalculationTable IsNot Nothing AndAlso CalculationTable.TableOutput.Columns.Count = 7 Then
+            ElseIf CalculationTable?.TableOutput?.Columns.Count = 7 Then
                 Return "GasCalc2.Source.ReportWithGanWithTable7.rdlc"
             Else
                 ' This counts distinct modules in Calculation.OutputArguments, not in the output
@@ -226,7 +226,7 @@ Public Class ReportFrame
                 localRow._Module = arg.Module
                 localRow.Parameter = arg.Name
                 localRow.Symbol = arg.Symbol
-                localRow.Unit = arg.Unit
+                localRow.Unit = arg.DisplayUnit
                 localRow.Value = arg.FormatedValue
                 Me.DataSetGAN.CalculateValues.Rows.Add(localRow)
             Next
@@ -235,7 +235,7 @@ Public Class ReportFrame
     End Sub
 
     Private Sub FillOutputTable()
-        If CalculationTable Is Nothing Then Return
+        If CalculationTable?.TableOutput Is Nothing Then Return
         Select Case CalculationTable.TableOutput.Columns.Count
             Case 5
                 FillOutputTable5Columns()
@@ -299,9 +299,10 @@ Public Class ReportFrame
     End Sub
 
     Private Sub FillOutputDiagram()
-        If CalculationDiagram Is Nothing Then Return
+        If CalculationDiagram?.DiagramData Is Nothing Then Return
         Dim localLanguage As DataSetGAN.ReportLanguageRow = Me.DataSetGAN.ReportLanguage.Rows.Item(0)
-        localLanguage.Chart_Title = CalculationDiagram.DiagramCurveTitle
+        localLanguage.Chart_Title = CalculationDiagram.DiagramTitle
+        localLanguage.Chart_CurveTitle = CalculationDiagram.DiagramCurveTitle
         localLanguage.Chart_X = CalculationDiagram.DiagramXTitle
         localLanguage.Chart_Y = CalculationDiagram.DiagramYTitle
         Me.DataSetGAN.DiagramData.Clear()
