@@ -220,6 +220,7 @@ Public Class CalculationControl
         Me.lblOutputArgumentsHeader.Text = ClsMultiLanguage.getItemNameFor("FrmCalcPane_C1TrueDBGrid2Caption")
         Me.ckBoxDiagram.Text = ClsMultiLanguage.getItemNameFor("FrmCalcPane_CheckBox1Diagram")
         Me.ckBoxSeperateWindow.Text = ClsMultiLanguage.getItemNameFor("FrmCalcPane_CheckBox2Diagram")
+        Me.GanControl.UpdateLanguage()
         Me.dgvOutputArguments.Invalidate()
     End Sub
 

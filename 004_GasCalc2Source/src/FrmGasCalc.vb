@@ -228,7 +228,7 @@ Public Class FrmGasCalc
         }
         Me.PanelDetails.Controls.Add(details)
         Me.TreeView1.SelectedNode = Me.TreeView1.Nodes(0)
-        Me.wSetStatusBarText(details.Gan.Name)
+        Me.wSetStatusBarText(If(details.Gan Is Nothing, String.Empty, details.Gan.Name))
     End Sub
 
 
@@ -801,8 +801,12 @@ Public Class FrmGasCalc
         ' wAddLanguageListToMenuItem must carry the identifiers.
         ClsMultiLanguage.LanguageIdentifier = DirectCast(sender, MenuItem).Text
 
+        ' The gas list is built anew with headers in the new language (its selection refreshes
+        ' the details panel), and the tree selection runs again for the status text.
+        wLoadGANListe()
         wSetMenuItemToEnable()
         wSetLanguage()
+        MyTreeView_AfterSelect(Me.TreeView1, Nothing)
     End Sub
 
     Private Sub wSetMenuItemToEnable()
@@ -829,8 +833,9 @@ Public Class FrmGasCalc
             If keyName.Length < 1 Then
                 Return (New List(Of String))
             End If
-            ' Returns the version keys under Office that contain an Excel subkey, such as "16.0".
-            ' If the Office key is missing, the list is empty.
+            ' Returns the version keys under Office that contain an Excel subkey, such as "16.0";
+            ' key names compare without case, as the registry does. If the Office key is missing,
+            ' the list is empty.
             Using subkey As Microsoft.Win32.RegistryKey = localMachine.OpenSubKey(keyName)
                 If subkey Is Nothing Then
                     Return (New List(Of String))
@@ -839,7 +844,7 @@ Public Class FrmGasCalc
                 For Each vers As String In subkey.GetSubKeyNames()
                     Using versSubkey As Microsoft.Win32.RegistryKey = subkey.OpenSubKey(vers)
                         For Each sub_ As String In versSubkey.GetSubKeyNames()
-                            If String.Equals(sub_, "Excel") Then
+                            If String.Equals(sub_, "Excel", StringComparison.OrdinalIgnoreCase) Then
                                 result.Add(vers)
                             End If
                         Next

@@ -191,19 +191,20 @@ Friend Class FrmLiterature
 
 
         Try
-            If Not File.Exists(fileAppPath) Then
+            ' A missing resource (s is Nothing) creates no file, so no empty copy is opened later.
+            If Not File.Exists(fileAppPath) AndAlso s IsNot Nothing Then
                 ' Runs only when the file is absent, so OpenOrCreate always creates a new file
                 ' here.
                 Dim streamToCopy As New FileStream(fileAppPath, FileMode.OpenOrCreate, FileAccess.Write)
                 s.CopyTo(streamToCopy)
                 streamToCopy.Close()
             End If
-        Catch ex As IOException
+
+            ' Opens the file with whatever program the shell associates with its extension.
+            Process.Start(fileAppPath)
+        Catch ex As Exception
             MsgBox(ex.StackTrace)
         End Try
-
-        ' Opens the file with whatever program the shell associates with its extension.
-        Process.Start(fileAppPath)
     End Sub
 
 

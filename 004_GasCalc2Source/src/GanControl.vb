@@ -15,10 +15,7 @@ Public Class GanControl
         _Data.Locale = Globalization.CultureInfo.CurrentUICulture
 
         ' Add any initialization after the InitializeComponent() call.
-        ColumnId.HeaderText = ClsMultiLanguage.getItemNameFor("FrmGasCalc_C1TrueDBGrid2ColumnID")
-        ColumnComponenet.HeaderText = ClsMultiLanguage.getItemNameFor("FrmGasCalc_C1TrueDBGrid2ColumnGasComp")
-        ColumnSymbol.HeaderText = ClsMultiLanguage.getItemNameFor("FrmGasCalc_C1TrueDBGrid2ColumnSymbol")
-        ColumnMol.HeaderText = ClsMultiLanguage.getItemNameFor("FrmGasCalc_C1TrueDBGrid2ColumnMole")
+        UpdateLanguage()
         ColumnMol.HeaderCell.Style.ForeColor = Color.Blue
 
         ' These names must match the DataPropertyName of the designer columns (Id, Component,
@@ -59,6 +56,17 @@ Public Class GanControl
 #End Region
 
 #Region "Functions"
+
+    ''' <summary>
+    ''' Column headings in the current language; CalculationControl calls it again on a language
+    ''' change.
+    ''' </summary>
+    Friend Sub UpdateLanguage()
+        ColumnId.HeaderText = ClsMultiLanguage.getItemNameFor("FrmGasCalc_C1TrueDBGrid2ColumnID")
+        ColumnComponenet.HeaderText = ClsMultiLanguage.getItemNameFor("FrmGasCalc_C1TrueDBGrid2ColumnGasComp")
+        ColumnSymbol.HeaderText = ClsMultiLanguage.getItemNameFor("FrmGasCalc_C1TrueDBGrid2ColumnSymbol")
+        ColumnMol.HeaderText = ClsMultiLanguage.getItemNameFor("FrmGasCalc_C1TrueDBGrid2ColumnMole")
+    End Sub
 
     Private Sub dgvContent_ColumnWidthChanged(ByVal sender As System.Object, ByVal e As DataGridViewColumnEventArgs) Handles dgvContent.ColumnWidthChanged
         UpdateFooter()
@@ -144,6 +152,7 @@ Public Class GanControl
             If Gan IsNot Nothing Then
                 dgvFooter.Columns(3).HeaderText = Gan.Sum.ToString("0.0000", Globalization.CultureInfo.CurrentUICulture)
             End If
+            dgvFooter.Invalidate()
         End If
     End Sub
 

@@ -57,9 +57,9 @@ Public Class clsGasAnalysis
 
 	Public Shared ReadOnly Property HasChanges As Boolean
 		Get
-			' An empty name means a document never saved, which counts as changed as soon as it
-			' holds any gas.
-			If "".Equals(LastLoadedFile) Then
+			' An empty name means a document never saved, and a missing file one that could not
+			' be read; either counts as changed as soon as it holds any gas.
+			If "".Equals(LastLoadedFile) OrElse Not IO.File.Exists(LastLoadedFile) Then
 				Return CurrentAnalysis.Gas.Count > 0
 			End If
 

@@ -154,7 +154,7 @@ Public Class FrmNeuEditCopy
         Me.TxtBSamplingPoint.DataBindings.Add(New Binding("Text", gas, "SamplingPoint"))
 
         Me.TxtTimeSampling.DataBindings.Clear()
-        Me.TxtTimeSampling.DataBindings.Add(New Binding("Text", gas, "SamplingTime"))
+        Me.TxtTimeSampling.DataBindings.Add(New Binding("Value", gas, "SamplingTime"))
 
         Me.TxtBAnalsisID.DataBindings.Clear()
         Me.TxtBAnalsisID.DataBindings.Add(New Binding("Text", gas, "AnalysisId"))
@@ -231,6 +231,7 @@ Public Class FrmNeuEditCopy
         Dim editValue As Double = 0
 
         Double.TryParse(cell.Value, editValue)
+        cell.Value = editValue
 
         ' Every edit is written into the gas row at once. FormClosing is what undoes it on cancel.
         Call SaveGANtoGas()
