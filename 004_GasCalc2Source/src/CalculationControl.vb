@@ -437,6 +437,7 @@ Public Class CalculationControl
 
     Private Sub CalculationControl_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         RemoveHandler ClsMultiLanguage.PropertyChanged, Me.MyHandler
+        Me._Calculation = Nothing
     End Sub
 
 #End Region

@@ -83,12 +83,16 @@ Public Class clsGasAnalysis
 	End Property
 
 	''' <summary>
-	''' Compares names, attributes and children regardless of order. Each child only needs some
+	''' Compares names, values, attributes and children regardless of order. Each child only needs some
 	''' matching child on the other side, so duplicates are not counted:
 	''' &lt;r&gt;&lt;a/&gt;&lt;a/&gt;&lt;/r&gt; and &lt;r&gt;&lt;a/&gt;&lt;/r&gt; compare equal. The
 	''' nested loops make each level quadratic in its child count.
 	''' </summary>
 	Private Shared Function IsDifferent(ByVal node1 As System.Xml.XmlNode, ByVal node2 As System.Xml.XmlNode) As Boolean
+		If Not String.Equals(node1.Value, node2.Value) Then 'Wert
+			Return True
+		End If
+
 		If Not String.Equals(node1.Name, node2.Name) Then 'Nodename
 			Return True
 		End If

@@ -203,6 +203,31 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub ACalculationShownAgainAfterTheDetailsComputes()
+        Using window = ShowMainWindow()
+            Dim tree = Part(Of TreeView)(window, "TreeView1")
+            Dim node = tree.Nodes(1).Nodes.OfType(Of CalculationTreeNode)().First(Function(n) TypeOf n.Calculation Is AGA8Calculation)
+            tree.SelectedNode = node
+            tree.SelectedNode = tree.Nodes(0)
+            tree.SelectedNode = node
+            ' The result reaches the new panel only when the disposed one no longer listens.
+            Dim gas = Part(Of GanControl)(Part(Of Panel)(window, "PanelDetails").Controls.OfType(Of CalculationControl)().Single(), "GanControl")
+            Dim until As Date = Date.Now.AddSeconds(30)
+            While gas.Gan Is Nothing AndAlso Date.Now < until
+                Application.DoEvents()
+            End While
+            Assert.NotNull(gas.Gan)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AChangedValueOfAGasIsAnUnsavedChange()
+        OpenExample()
+        clsGasAnalysis.CurrentAnalysis.Gas(0).Name &= " renamed"
+        Assert.True(clsGasAnalysis.HasChanges)
+    End Sub
+
+    <Fact>
     Public Sub UnitsConvertTheShownCalculation()
         Using window = ShowMainWindow()
             Dim node = Part(Of TreeView)(window, "TreeView1").Nodes(1).Nodes.OfType(Of CalculationTreeNode)().First(Function(n) TypeOf n.Calculation Is HeaterCalculation)
