@@ -13,6 +13,7 @@ Public Class ClsStart
   <STAThread()>
   Public Shared Sub main()
     ObjFrmStart.Show()
+    ObjFrmStart.Refresh()
     licence = FrmGasCalc.App.LicenseHandler.LicenseStateAsString
 
     ' The saved language is set before the main window is constructed, so texts fetched during
