@@ -326,7 +326,7 @@ int gm_state(const double *y, double T, double p, int phase, int pseudo, state_t
     st->rhom = 1 / v;
     st->rho = M / 1000 / v;
     st->h = (h0 + (T * da - a) * L + RT * (Z - 1)) / M;
-    st->u = st->h - P * v / M / 1000;
+    st->u = st->h - P * v / M;
     st->s = (s0 + RGAS * log(Z - B) + da * L) / M;
     st->cv = cv / M;
     st->cp = cp / M;

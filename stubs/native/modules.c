@@ -363,7 +363,7 @@ EXPORT double gasprop_21(double *x58, short *check, double *res38, double *conv5
 }
 
 /* Composition conversions at 15 degC and 100 kPa. Mode 0 vol->mol, 1 mass->mol, 2 mol->vol,
-   3 mol->volume concentration, 4 mol->mass, 5 mol->mass concentration [g/m3]. The fractions
+   3 mol->volume concentration, 4 mol->mass, 5 mol->mass concentration [mg/m3]. The fractions
    keep the total of the input (mol-% in, %-values out; fractions in, fractions out). Plain
    arithmetic, so no range of check applies. */
 static void convert58(const double *x, double *out, short check, short *err, int mode)
@@ -387,7 +387,7 @@ static void convert58(const double *x, double *out, short check, short *err, int
         for (i = 0; i < NCOMP; i++) y[i] = mode <= 1 ? out[i] / s : f[i];
         Vm = gm_Zvir(y, T, p) * RGAS * T / (p * 1e6);
         for (i = 0; i < NCOMP; i++)
-            out[i] = mode == 5 ? out[i] / Vm : mode == 3 ? out[i] * RGAS * T / (p * 1e6) / Vm * sum : out[i] / s * sum;
+            out[i] = mode == 5 ? out[i] * 1000 / Vm : mode == 3 ? out[i] * RGAS * T / (p * 1e6) / Vm * sum : out[i] / s * sum;
     }
     *err = (short)e;
 }
