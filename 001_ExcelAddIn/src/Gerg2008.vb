@@ -958,7 +958,7 @@ Public Class Gerg2008
             ' text instead of an error.
             If count > 0 Then
 
-                Dim arraySrc(count, 24) As Double
+                Dim arraySrc(count - 1, 23) As Double
                 For i = 1 To 24
 
                     For j = 1 To count

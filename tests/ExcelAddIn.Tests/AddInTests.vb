@@ -56,6 +56,14 @@ Public Class AddInTests
     End Sub
 
     <Fact>
+    Public Sub PhaseEnvelopeHasNoEmptyLastRowOrColumn()
+        Dim envelope = Assert.IsType(Of Double(,))(Gerg2008.Gerg08_Phase_Env(X21, 6, 200, 1, 0.1, 100, 20, 0.1, 0))
+        Dim last As Integer = envelope.GetLength(0) - 1
+        Assert.Equal(24, envelope.GetLength(1))
+        Assert.Contains(Enumerable.Range(0, 24), Function(column) envelope(last, column) <> 0)
+    End Sub
+
+    <Fact>
     Public Sub TransposeArrayTurnsARowIntoAColumnForATallCaller()
         Dim sheet As NetOffice.ExcelApi.Worksheet = Excel.Workbooks.Add().Worksheets(1)
         Dim row As Object() = {1.0, 2.0, 3.0}
