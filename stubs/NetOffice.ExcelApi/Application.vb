@@ -81,7 +81,6 @@ Namespace NetOffice.ExcelApi
             Dim wb As New Workbook()
             wb.Worksheets.Add("Sheet1")
             _Workbooks.Add(wb)
-            _Application.OnWorkbookOpen(wb)
             Return wb
         End Function
 
