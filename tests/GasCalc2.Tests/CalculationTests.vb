@@ -5,6 +5,7 @@ Imports GasCalc
 ''' Every calculation of GasCalc2's tree computes a demo gas on the thread pool and reports its
 ''' outputs with CalculationFinished; a gas that is not a demo gas gets the module's licence text.
 ''' </summary>
+<Collection("GasCalc2")>
 Public Class CalculationTests
     Private Shared Function Run(calculation As ICalculation, gan As IGan) As ICollection(Of LocalizedArgument)
         Dim gasCalculation = TryCast(calculation, IGanCalculation)

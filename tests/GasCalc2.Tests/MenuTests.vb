@@ -7,6 +7,7 @@ Imports Microsoft.Win32
 ''' GasCalc2's menu jobs as a user meets them in Demo mode, through the main window where they
 ''' need one (run under Xvfb).
 ''' </summary>
+<Collection("GasCalc2")>
 Public Class MenuTests
     Implements IDisposable
 

@@ -3,6 +3,7 @@ Imports System.IO
 ''' <summary>
 ''' GasCalc2's start pieces: the language table and the default analysis file.
 ''' </summary>
+<Collection("GasCalc2")>
 Public Class ProgramTests
     <Fact>
     Public Sub LanguageTableAnswersInGermanAndEnglish()

@@ -6,6 +6,7 @@ Imports Microsoft.Reporting.WinForms
 ''' Report ▸ Print: the layout ReportFrame picks and the tables it fills, and the extended
 ''' calculation's choice of outputs. Forms are shown, so these run under Xvfb.
 ''' </summary>
+<Collection("GasCalc2")>
 Public Class ReportTests
     Private Shared Function DemoGas() As GasAnalysis.GasRow
         ClsSettings.CurrentOpenFileName = FrmGasCalc.App.LicenseHandler.FullPath & "example.xga"
