@@ -32,10 +32,12 @@ Friend NotInheritable Class ErrorMessage
                         ' name. A duplicate ErrNo in the XML makes Dictionary.Add throw.
                         tbl.ReadXml(s)
                         s.Dispose()
-                        _Fehlermeldungen = New Dictionary(Of Long, String)
+                        Dim dict As New Dictionary(Of Long, String)
                         For Each msg As Fehlermeldungen.FehlermeldungRow In tbl
-                            _Fehlermeldungen.Add(msg.ErrNo, msg.Message)
+                            dict.Add(msg.ErrNo, msg.Message)
                         Next
+                        Threading.Thread.MemoryBarrier()
+                        _Fehlermeldungen = dict
                     End If
                 End SyncLock
             End If
