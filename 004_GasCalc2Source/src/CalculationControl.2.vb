@@ -18,7 +18,7 @@ Module CalculationControl
             Return New GroupedInputControl(groupedInputArgument)
         End If
 
-        Throw New ArgumentException("Unable to find control for argument of type {0}", argument.GetType().Name)
+        Throw New ArgumentException(String.Format("Unable to find control for argument of type {0}", argument.GetType().Name))
     End Function
 
 End Module
