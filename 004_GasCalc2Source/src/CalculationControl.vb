@@ -66,6 +66,7 @@ Public Class CalculationControl
         End Get
         Set(ByVal value As ICalculation)
             Me._Calculation = value
+            Me._CalculationRunning = False
             ' The first finished run after a new calculation also sizes the output splitters.
             Me._NeedOutputPack = True
             UpdateControls()
@@ -154,6 +155,9 @@ Public Class CalculationControl
             Me.dgvOutputArguments.DataSource = Me.Calculation.OutputArguments
 
             Me.layoutInputTable.RowStyles.Clear()
+            Do While Me.layoutInputTable.Controls.Count > 0
+                Me.layoutInputTable.Controls(0).Dispose()
+            Loop
             Me.layoutInputTable.Controls.Clear()
             For Each arg In Me.Calculation.InputArguments
                 Dim ctrl = GetControlForArgument(arg)
@@ -475,6 +479,9 @@ Public Class CalculationControl
                         result.Append(str)
                     End If
                 Loop
+                If pos = 0 Then
+                    result.Append(str)
+                End If
                 Return result.ToString
             End If
         End If
@@ -491,6 +498,7 @@ Public Class CalculationControl
         If Me.ckBoxSeperateWindow.Checked Then
             Dim f As New FrmChartPase(Me.graph)
             f.ShowDialog()
+            f.Dispose()
             Me.ckBoxSeperateWindow.Checked = False
         End If
     End Sub
