@@ -63,16 +63,18 @@ Public NotInheritable Class ClsMultiLanguage
     End Sub
 
     Private Shared Function GetFunktionDataTable() As DataTable
-        Dim aStream As Stream = Assembly.GetExecutingAssembly.GetManifestResourceStream("GasCalc2.Source.Funktionen.xml")
         Dim aFunktionen As New Funktionen.FunktionDataTable      'init datatable
-        aFunktionen.ReadXml(aStream)
+        Using aStream As Stream = Assembly.GetExecutingAssembly.GetManifestResourceStream("GasCalc2.Source.Funktionen.xml")
+            aFunktionen.ReadXml(aStream)
+        End Using
         Return aFunktionen
     End Function
 
     Private Shared Function GetMultiLanguageDataTable() As DataTable
-        Dim aStream As Stream = Assembly.GetExecutingAssembly.GetManifestResourceStream("GasCalc2.Source.MultiLanguage.xml")
         Dim aMultilanguage As New Multilanguage.MultilanguageDataTable      'init datatable
-        aMultilanguage.ReadXml(aStream)
+        Using aStream As Stream = Assembly.GetExecutingAssembly.GetManifestResourceStream("GasCalc2.Source.MultiLanguage.xml")
+            aMultilanguage.ReadXml(aStream)
+        End Using
         Return aMultilanguage
     End Function
 
