@@ -5,12 +5,13 @@ Public Class CheckBoxInputControl
         ' This call is required by the designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
+        cbName.Checked = argument.Value <> 0
         Me._Argument = argument
         cbName.Text = argument.Name
     End Sub
 
     ''' <summary>
-    ''' Value gets 1 or 0, not a Boolean. The box starts checked from the designer, and Value is
+    ''' Value gets 1 or 0, not a Boolean. The box starts from the argument's Value, and Value is
     ''' written only when the state changes.
     ''' </summary>
     Private Sub SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbName.CheckStateChanged

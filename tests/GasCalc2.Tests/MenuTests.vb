@@ -264,6 +264,14 @@ Public Class MenuTests
                 Assert.Equal(calculation.Calculation.Description, Part(Of StatusBar)(window, "MyStatusBar").Panels(0).Text)
                 Assert.Equal(ClsMultiLanguage.getItemNameFor("FrmCalcPane_Label2"), Part(Of Label)(calculation, "lblInputArgumentsHeader").Text)
                 Assert.Equal(ClsMultiLanguage.getItemNameFor("FrmGasCalc_C1TrueDBGrid2ColumnGasComp"), Part(Of GanControl)(calculation, "GanControl").ColumnComponenet.HeaderText)
+
+                ' A box the user unchecked stays unchecked when the new language rebuilds the inputs.
+                calculation.Calculation = New MNumX21Calculation
+                Dim box = Function() Part(Of TableLayoutPanel)(calculation, "layoutInputTable").Controls.OfType(Of CheckBoxInputControl)().First().cbName
+                box().CheckState = CheckState.Unchecked
+                ClsMultiLanguage.LanguageIdentifier = "EN"
+                Assert.False(box().Checked)
+                Assert.Equal(0, CInt(calculation.Calculation.InputArguments.First().Value))
             Finally
                 ClsMultiLanguage.LanguageIdentifier = "EN"
             End Try
