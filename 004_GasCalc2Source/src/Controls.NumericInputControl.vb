@@ -69,14 +69,15 @@ Public Class NumericInputControl
         End If
         Dim lblSize As SizeF = lblHeading.GetPreferredSize(measureSize)
         Dim txtInputSize = txtInput.GetPreferredSize(proposedSize)
-        Dim preferedWidth = Math.Max(txtInputSize.Width + txtInput.Margin.Horizontal, lblHeading.Margin.Vertical + lblHeading.MinimumSize.Width)
+        Dim preferedWidth = Math.Max(txtInputSize.Width + txtInput.Margin.Horizontal, lblHeading.Margin.Horizontal + lblHeading.MinimumSize.Width)
         Dim preferedHeight = CInt(lblSize.Height + lblHeading.Margin.Vertical + txtInputSize.Height + txtInput.Margin.Vertical)
         Return New Size(preferedWidth, preferedHeight)
     End Function
 
     Private Sub txtInput_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles txtInput.Validating
-        ' Validating relies on the red background set above, so focus stays in the box until the
-        ' text parses.
+        ' Validating refreshes and then relies on the red background set above, so focus stays in
+        ' the box until the text parses.
+        UpdateArgumentValueIfRequired()
         e.Cancel = (txtInput.BackColor = Color.Red)
     End Sub
 End Class

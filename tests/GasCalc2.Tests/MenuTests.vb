@@ -247,6 +247,27 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub AnInputKeepsTheFocusUntilItsTextIsANumber()
+        Dim pressure As New CalculationArgument("p", "p", "MPa", 1.0)
+        Using form As New Form
+            Dim input As New NumericInputControl(pressure)
+            Dim other As New TextBox
+            form.Controls.AddRange({input, other})
+            form.Show()
+            ' The user types into the box and leaves it with Tab.
+            Dim box = Part(Of TextBox)(input, "txtInput")
+            box.Focus()
+            box.Text = "x"
+            form.SelectNextControl(box, True, True, True, True)
+            Assert.True(box.Focused)
+            box.Text = "5"
+            form.SelectNextControl(box, True, True, True, True)
+            Assert.True(other.Focused)
+            Assert.Equal(5.0, CDbl(pressure.Value))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LanguageSwitchesTheWindowTheDetailsAndTheCalculation()
         Using window = ShowMainWindow()
             Try
