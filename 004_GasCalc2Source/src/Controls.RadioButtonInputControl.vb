@@ -42,7 +42,10 @@ Public Class RadioButtonInputControl
 
     Public Overrides Function GetPreferredSize(ByVal proposedSize As System.Drawing.Size) As System.Drawing.Size
         ' The group box caption is measured separately because it takes space above the table.
-        Dim textSize = (Me.CreateGraphics().MeasureString(GroupBox1.Text, GroupBox1.Font, proposedSize, New StringFormat()))
+        Dim textSize As System.Drawing.SizeF
+        Using g = Me.CreateGraphics(), sf As New StringFormat()
+            textSize = g.MeasureString(GroupBox1.Text, GroupBox1.Font, proposedSize, sf)
+        End Using
         Dim horizontalMargin = GroupBox1.Padding.Horizontal
         Dim vetricalMargin = GroupBox1.Padding.Vertical
         Dim preferedWidth = CInt(textSize.Width + horizontalMargin)
