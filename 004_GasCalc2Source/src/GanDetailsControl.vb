@@ -116,6 +116,11 @@ Public Class GanDetailsControl
                 End If
 
             Next
+        Else
+            _MolSum = Double.NaN
+            _VolSum = Double.NaN
+            _MasSum = Double.NaN
+            _Data.Clear()
         End If
         ' Totals changed without any width change, so the footer is rebuilt by hand.
         DataGridView1_ColumnWidthChanged(Nothing, Nothing)
