@@ -49,7 +49,10 @@ Public Class GroupedInputControl
         ' overridden because the default implementation of GroupboBox does not match
         ' the calculation for grouped controls          
 
-        Dim stringSize As SizeF = CreateGraphics().MeasureString(GroupBox1.Text, GroupBox1.Font, proposedSize, New StringFormat())
+        Dim stringSize As SizeF
+        Using g As Graphics = CreateGraphics(), sf As New StringFormat()
+            stringSize = g.MeasureString(GroupBox1.Text, GroupBox1.Font, proposedSize, sf)
+        End Using
 
         ' Calculate space the control itself uses
         ' The title text, or the contained child controls, may be wider
