@@ -14,7 +14,7 @@ Public Class CheckBoxInputControl
     ''' Value gets 1 or 0, not a Boolean. The box starts from the argument's Value, and Value is
     ''' written only when the state changes.
     ''' </summary>
-    Private Sub SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbName.CheckStateChanged
+    Private Sub cbName_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbName.CheckStateChanged
         If _Argument IsNot Nothing Then
             If cbName.Checked Then
                 _Argument.Value = 1

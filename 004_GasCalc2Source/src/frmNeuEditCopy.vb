@@ -211,7 +211,7 @@ Public Class FrmNeuEditCopy
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub DataGridView1New_ColumnMinimumWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles DataGridView1New.ColumnWidthChanged
+    Private Sub DataGridView1New_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles DataGridView1New.ColumnWidthChanged
         ' The footer columns mirror the grid widths so the total lines up under the mole column.
         Me.DataGridView2Footer.Columns(0).Width = Me.DataGridView1New.Columns(0).Width
         Me.DataGridView2Footer.Columns(1).Width = Me.DataGridView1New.Columns(1).Width
