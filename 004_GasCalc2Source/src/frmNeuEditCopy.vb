@@ -246,14 +246,14 @@ Public Class FrmNeuEditCopy
         ' The button text is the dialog's state. Part 1 of the "$"-split language string means
         ' "check" and part 2 means "save". That string needs at least two "$" separators, and both
         ' branches compare against the same text.
-        If CmdNext.Text = New String(CType(ClsMultiLanguage.getItemNameFor("FrmNeuEditCopy_CmdNext"), Char())).Split("$"c)(1) Then
+        If CmdNext.Text = ClsMultiLanguage.getItemNameFor("FrmNeuEditCopy_CmdNext").Split("$"c)(1) Then
 
             CmdNext.Focus()
 
             Me.CmdBack.Visible = True
             Me.DataGridView1New.ReadOnly = True
             Me.PnlDeteils.Enabled = False
-            Me.CmdNext.Text = New String(CType(ClsMultiLanguage.getItemNameFor("FrmNeuEditCopy_CmdNext"), Char())).Split("$"c)(2)
+            Me.CmdNext.Text = ClsMultiLanguage.getItemNameFor("FrmNeuEditCopy_CmdNext").Split("$"c)(2)
 
 
             For intColumns As Integer = 0 To Me.DataGridView1New.Columns.Count - 1
@@ -292,7 +292,7 @@ Public Class FrmNeuEditCopy
             ' This refreshes the footer total after a possible normalize.
             Call calculateSum()
 
-        ElseIf CmdNext.Text = New String(CType(ClsMultiLanguage.getItemNameFor("FrmNeuEditCopy_CmdNext"), Char())).Split("$"c)(2) Then
+        ElseIf CmdNext.Text = ClsMultiLanguage.getItemNameFor("FrmNeuEditCopy_CmdNext").Split("$"c)(2) Then
             Call SaveGANtoGas()
             ' Only this path keeps the edits. Cancel and the window close button leave UndoChanges
             ' True, so FormClosing reverts them.
@@ -347,7 +347,7 @@ Public Class FrmNeuEditCopy
             End If
         Next
 
-        Me.CmdNext.Text = New String(CType(ClsMultiLanguage.getItemNameFor("FrmNeuEditCopy_CmdNext"), Char())).Split("$"c)(1)
+        Me.CmdNext.Text = ClsMultiLanguage.getItemNameFor("FrmNeuEditCopy_CmdNext").Split("$"c)(1)
     End Sub
 
     Private Sub CmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdCancel.Click
@@ -365,7 +365,7 @@ Public Class FrmNeuEditCopy
         Me.Label4.Text = ClsMultiLanguage.getItemNameFor("FrmGasCalc_Label4")
         Me.Label6.Text = ClsMultiLanguage.getItemNameFor("FrmGasCalc_Label5")
         Me.Label7.Text = ClsMultiLanguage.getItemNameFor("FrmGasCalc_Label6")
-        Me.CmdNext.Text = New String(CType(ClsMultiLanguage.getItemNameFor("FrmNeuEditCopy_CmdNext"), Char())).Split("$"c)(1)
+        Me.CmdNext.Text = ClsMultiLanguage.getItemNameFor("FrmNeuEditCopy_CmdNext").Split("$"c)(1)
 
     End Sub
 
