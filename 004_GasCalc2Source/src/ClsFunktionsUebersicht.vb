@@ -20,10 +20,10 @@ Public Class ClsFunktionsUebersicht
     End Sub
 
     Private Sub init()
-        myFunktionen = GetDataSet()
+        myFunktionen = GetFunktionDataTable()
     End Sub
 
-    Private Function GetDataSet() As DataTable
+    Private Function GetFunktionDataTable() As DataTable
         ' The resource name must be the namespace plus the file name. If the resource is not
         ' found, the stream is Nothing and construction fails.
         Dim aStream As Stream = Assembly.GetExecutingAssembly.GetManifestResourceStream("GasCalc2.Source.Funktionen.xml")

@@ -44,10 +44,10 @@ Public NotInheritable Class ClsMultiLanguage
 
     Private Shared Sub initLanguageVars()
         myMultiLanguage = GetMultiLanguageDataTable()
-        addFunctionStringsToMYTABLENANE()
+        addFunctionStringsToLanguageTable()
     End Sub
 
-    Private Shared Sub addFunctionStringsToMYTABLENANE()
+    Private Shared Sub addFunctionStringsToLanguageTable()
         Dim funkDT As DataTable = GetFunktionDataTable()
         For Each row As Funktionen.FunktionRow In funkDT.Rows
             Dim newRow As Multilanguage.MultilanguageRow = myMultiLanguage.NewRow

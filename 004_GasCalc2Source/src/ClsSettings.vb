@@ -88,7 +88,7 @@ Friend NotInheritable Class ClsSettings
         For Each tbl As DataTable In Tables
             AddHandler tbl.RowChanged, AddressOf AnyTableRowChanged
             AddHandler tbl.RowDeleted, AddressOf AnyTableRowChanged
-            AddHandler tbl.TableNewRow, AddressOf AnyTableRowAdded
+            AddHandler tbl.TableNewRow, AddressOf AnyTableNewRow
         Next
     End Sub
 
@@ -117,7 +117,7 @@ Friend NotInheritable Class ClsSettings
     Private Sub AnyTableRowChanged(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
         save()
     End Sub
-    Private Sub AnyTableRowAdded(ByVal sender As Object, ByVal e As DataTableNewRowEventArgs)
+    Private Sub AnyTableNewRow(ByVal sender As Object, ByVal e As DataTableNewRowEventArgs)
         save()
     End Sub
     Public Shared Event PropertyChanged As PropertyChangedEventHandler

@@ -100,7 +100,7 @@ Public Class FrmGasCalc
     Private Sub BuildTree()
         Me.TreeView1.Nodes.Clear()
         ' The first top-level node must keep New, Edit, Copy and Delete as children 0 to 3.
-        ' MyTreeView_AfterSelect and the MINewAnalysis, MIEdit, MICopy and MIDelete handlers find
+        ' TreeView1_AfterSelect and the MINewAnalysis, MIEdit, MICopy and MIDelete handlers find
         ' these actions by index, so reordering them changes which action runs.
         Me.TreeView1.Nodes.AddRange(New TreeNode() {New LocalizedTreeNode("FrmGasCalc_Menu_Gan", 2, New TreeNode() {New LocalizedTreeNode("FrmGasCalc_Menu_GanNew", 0), New LocalizedTreeNode("FrmGasCalc_Menu_GanEdit", 1), New LocalizedTreeNode("FrmGasCalc_Menu_GanCopy", 4), New LocalizedTreeNode("FrmGasCalc_Menu_GanDelete", 3)}), New LocalizedTreeNode("FrmGasCalc_Menu_Calc", 5, New TreeNode() {New LocalizedTreeNode("FrmGasCalc_Menu_CalcGprop", 10, New TreeNode() {New CalculationTreeNode("FrmGasCalc_Menu_CalcGpropRefFixed", 7, New GasPropCalculationFixed), New CalculationTreeNode("FrmGasCalc_Menu_CalcGpropRefVariable", 7, New GasPropCalculationVariable)}), New CalculationTreeNode("FrmGasCalc_Menu_CalcComb", 7, New CombustionCalculation), New LocalizedTreeNode("FrmGasCalc_Menu_CalcCO2", 10, New TreeNode() {New CalculationTreeNode("FrmGasCalc_Menu_CalcCO2X21", 7, New CO2Calculation), New CalculationTreeNode("FrmGasCalc_Menu_CalcCO2HsRho", 7, New CO2HsRhoCalculation)}), New LocalizedTreeNode("FrmGasCalc_Menu_CalcMnum", 10, New TreeNode() {New CalculationTreeNode("FrmGasCalc_Menu_CalcMnumX21", 7, New MNumX21Calculation), New CalculationTreeNode("FrmGasCalc_Menu_CalcMnumHsRho", 7, New MNumHsRhoCalculation)}), New LocalizedTreeNode("FrmGasCalc_Menu_CalcSgerg", 10, New TreeNode() {New CalculationTreeNode("FrmGasCalc_Menu_CalcSgergPT", 7, New SGergX21Calculation), New CalculationTreeNode("FrmGasCalc_Menu_CalcSgergHsRho", 7, New SGergHsRhoCalculation)}), New CalculationTreeNode("FrmGasCalc_Menu_CalcAga8", 7, New AGA8Calculation), New LocalizedTreeNode("FrmGasCalc_Menu_CalcGerg", 10, New TreeNode() {New CalculationTreeNode("FrmGasCalc_Menu_CalcGergPhys", 7, New GergPhysCalculation), New CalculationTreeNode("FrmGasCalc_Menu_CalcGergFlash", 7, New GergFlashCalculation), New CalculationTreeNode("FrmGasCalc_Menu_CalcGergPhase", 7, New GergPhaseCalculation)}), New LocalizedTreeNode("FrmGasCalc_Menu_CalcGWater", 10, New TreeNode() {New CalculationTreeNode("FrmGasCalc_Menu_CalcGWaterCont", 7, New GWaterContCalculation), New CalculationTreeNode("FrmGasCalc_Menu_CalcGWaterDew", 7, New GWaterDewCalculation)}), New LocalizedTreeNode("FrmGasCalc_Menu_CalcTranprop", 10, New TreeNode() {New CalculationTreeNode("FrmGasCalc_Menu_CalcTranpropPT", 7, New TranPropPTCalculation), New CalculationTreeNode("FrmGasCalc_Menu_CalcTranpropDT", 7, New TranPropDTCalculation)}), New LocalizedTreeNode("FrmGasCalc_Menu_CalcCompress", 10, New TreeNode() {New CalculationTreeNode("FrmGasCalc_Menu_CalcCompressA", 7, New CompressorACalculation), New CalculationTreeNode("FrmGasCalc_Menu_CalcCompressB", 7, New CompressorBCalculation), New CalculationTreeNode("FrmGasCalc_Menu_CalcCompressC", 7, New CompressorCCalculation)}), New CalculationTreeNode("CalcNameFull_CalcHeater", 7, New HeaterCalculation), New CalculationTreeNode("FrmGasCalc_Menu_CalcOrifice", 7, New OrificeCalculation), New CalculationTreeNode("FrmGasCalc_Menu_CalcExtend", 12, New ExtendCalculation)})})
         Me.TreeView1.Nodes(0).Expand()
@@ -157,7 +157,7 @@ Public Class FrmGasCalc
         End If
     End Sub
 
-    Private Sub MyTreeView_AfterSelect(ByVal sender As System.Object, _
+    Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, _
     ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
 
 
@@ -806,7 +806,7 @@ Public Class FrmGasCalc
         wLoadGANListe()
         wSetMenuItemToEnable()
         wSetLanguage()
-        MyTreeView_AfterSelect(Me.TreeView1, Nothing)
+        TreeView1_AfterSelect(Me.TreeView1, Nothing)
     End Sub
 
     Private Sub wSetMenuItemToEnable()

@@ -71,12 +71,12 @@ Public Class GanDetailsControl
             lblSamplingTime.Text += String.Format(" {0}", Gan.SamplingTime)
             lblAnalysedBy.Text += String.Format(" {0}", Gan.AnalysedBy)
 
-            Dim íGan As GasCalc.IGan = clsGasAnalysis.ConvertToGAN(Gan)
+            Dim molGan As GasCalc.IGan = clsGasAnalysis.ConvertToGAN(Gan)
 
             Dim BasisVolType As Int16 = 0 ' 0=15C/1bar 1=293.15K/1.01325bar
             Dim BasisMassType As Int16 = 0 ' 0=15C/1bar 1=273.15K/1.01325bar
-            Dim íGan2 As GasCalc.IGan = FrmGasCalc.App.GasProp.X58_mol_x58_vol(íGan, 2, BasisVolType)
-            Dim íGan3 As GasCalc.IGan = FrmGasCalc.App.GasProp.X58_mol_c58_mas(íGan, 2, BasisMassType)
+            Dim volGan As GasCalc.IGan = FrmGasCalc.App.GasProp.X58_mol_x58_vol(molGan, 2, BasisVolType)
+            Dim masGan As GasCalc.IGan = FrmGasCalc.App.GasProp.X58_mol_c58_mas(molGan, 2, BasisMassType)
 
             _MolSum = 0
             _VolSum = 0
@@ -87,25 +87,25 @@ Public Class GanDetailsControl
             ' Components are indexed 1 to 58; only non-zero mole values get a row, so each total
             ' covers just those rows.
             For i = 1 To 58
-                If íGan.ToArray(i) <> 0 Then
+                If molGan.ToArray(i) <> 0 Then
                     Dim Row As New List(Of Object)
                     Row.Add(i)
                     Row.Add(ClsMultiLanguage.getItemNameFor(i))
                     Row.Add(clsGasAnalysis.Symbols(i))
 
-                    Row.Add(íGan.ToArray(i))
-                    _MolSum += íGan.ToArray(i)
+                    Row.Add(molGan.ToArray(i))
+                    _MolSum += molGan.ToArray(i)
 
                     If BasisVolType = 0 Then
-                        Row.Add(íGan2.ToArray(i))
-                        _VolSum += íGan2.ToArray(i)
+                        Row.Add(volGan.ToArray(i))
+                        _VolSum += volGan.ToArray(i)
                     Else
                         Row.Add(Double.NaN)
                     End If
 
                     If BasisMassType = 0 Then
-                        Row.Add(íGan3.ToArray(i))
-                        _MasSum += íGan3.ToArray(i)
+                        Row.Add(masGan.ToArray(i))
+                        _MasSum += masGan.ToArray(i)
                     Else
                         Row.Add(Double.NaN)
                     End If

@@ -9,7 +9,7 @@ Public Class ProgressStatus
     ''' <summary>
     ''' Index of the panel that hosts the progress bar; -1 means no panel has been chosen yet.
     ''' </summary>
-    Private _progressBar As Integer = -1
+    Private _progressBarPanelIndex As Integer = -1
 
     Public Sub New()
         Me.progressBar.Hide()
@@ -24,13 +24,13 @@ Public Class ProgressStatus
     ''' <remarks></remarks>
     Public Property setProgressBar() As Integer
         Get
-            Return Me._progressBar
+            Return Me._progressBarPanelIndex
         End Get
         Set(ByVal value As Integer)
-            Me._progressBar = value
+            Me._progressBarPanelIndex = value
             ' An owner-drawn panel makes the status bar raise DrawItem, which places the progress
             ' bar; an index outside Panels throws here.
-            Me.Panels.Item(Me._progressBar).Style = StatusBarPanelStyle.OwnerDraw
+            Me.Panels.Item(Me._progressBarPanelIndex).Style = StatusBarPanelStyle.OwnerDraw
         End Set
     End Property
 
