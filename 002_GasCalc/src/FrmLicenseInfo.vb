@@ -76,11 +76,11 @@ Friend Class FrmLicenseInfo
 
     End Sub
 
-    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         FindForm.Close()
     End Sub
 
-    Private Sub abInfo_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles labInfo.LinkClicked
+    Private Sub labInfo_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles labInfo.LinkClicked
         Try
             Dim txt As String = "mailto:" & GasCalcSupportEmail
             ' Opens the default mail handler. Any failure to start it is caught and ignored, and

@@ -228,7 +228,7 @@ Friend Class GasProp1995
     Private Sub Calc_Variable(gan As Object, p2_MPa As Object, T1_K As Object, T2_K As Object, check As Short)
         ' Multiplying MPa by 1000 gives kPa, the unit of pn and of the range limits below. For
         ' example, 0.101325 MPa becomes 101.325.
-        Dim p2_Pa As Double = CDbl(p2_MPa) * 1000.0
+        Dim p2_kPa As Double = CDbl(p2_MPa) * 1000.0
         Dim T1 As Double = CDbl(T1_K)
         Dim T2 As Double = CDbl(T2_K)
 
@@ -240,7 +240,7 @@ Friend Class GasProp1995
                 ErrNo = 218
             ElseIf ((T2 < 270) OrElse (T2 > 300)) Then
                 ErrNo = 218
-            ElseIf ((p2_Pa < 95) OrElse (p2_Pa > 105)) Then
+            ElseIf ((p2_kPa < 95) OrElse (p2_kPa > 105)) Then
                 ErrNo = 219
             End If
         ElseIf check = 2 Then
@@ -248,7 +248,7 @@ Friend Class GasProp1995
                 ErrNo = 218
             ElseIf ((T2 < 255) OrElse (T2 > 315)) Then
                 ErrNo = 218
-            ElseIf ((p2_Pa < 90) OrElse (p2_Pa > 110)) Then
+            ElseIf ((p2_kPa < 90) OrElse (p2_kPa > 110)) Then
                 ErrNo = 219
             End If
         End If
@@ -268,15 +268,15 @@ Friend Class GasProp1995
             Dim f_2 As Double = (1 + 0.00001 * (T1 - Tn))
             Dim Him_1 As Double = CDbl(Him_15C) / f_2
             ' Example: T2 = 298.15 K and p2 = 101.325 kPa give f_Z = 1.00025 / 1 = 1.00025.
-            Dim f_Z As Double = (1 + 0.000025 * (T2 - Tn)) / (1 + 0.00002 * (p2_Pa - pn))
+            Dim f_Z As Double = (1 + 0.000025 * (T2 - Tn)) / (1 + 0.00002 * (p2_kPa - pn))
             Dim Z_2 As Double = CDbl(Z_15C) * f_Z
             Dim Hs_2 As Double = Hsm_1 / CDbl(M)
             Dim Hi_2 As Double = Him_1 / CDbl(M)
             ' With p2 in kPa, p2/(Z·Rm·T2) is the molar density in kmol/m³. At 101.325 kPa,
             ' 288.15 K and Z = 1 this is about 0.04229.
-            Dim Hsv_2 As Double = Hsm_1 * p2_Pa / (Z_2 * Rm * T2)
-            Dim Hiv_2 As Double = Him_1 * p2_Pa / (Z_2 * Rm * T2)
-            Dim Rho_2 As Double = p2_Pa * CDbl(M) / (Z_2 * Rm * T2)
+            Dim Hsv_2 As Double = Hsm_1 * p2_kPa / (Z_2 * Rm * T2)
+            Dim Hiv_2 As Double = Him_1 * p2_kPa / (Z_2 * Rm * T2)
+            Dim Rho_2 As Double = p2_kPa * CDbl(M) / (Z_2 * Rm * T2)
             ' 1 kWh is 3.6 MJ.
             Dim Hsv_kWh_2 As Double = Hsv_2 / 3.6
             Dim Hiv_kWh_2 As Double = Hiv_2 / 3.6

@@ -13,7 +13,7 @@
     Shared Sub New()
         LibraryLoader.Load("Mod_Orifice.dll")
     End Sub
-    Private Declare Sub f Lib "Mod_Orifice.dll" Alias "orifice" (ByVal x21() As Double, ByRef P As Double, ByRef T As Double, _
+    Private Declare Sub vOrifice Lib "Mod_Orifice.dll" Alias "orifice" (ByVal x21() As Double, ByRef P As Double, ByRef T As Double, _
                                                                  ByRef delta_P As Double, ByRef d_or_20 As Double, ByRef d_pi_20 As Double, _
                                                                  ByRef expan_or_20 As Double, ByRef expan_pi_20 As Double, _
                                                                  ByRef Tappings As Short, ByRef Check As Short, _
@@ -63,7 +63,7 @@
         If Licensed(xi) Then
             ' The gas is converted to 21 components, and the first array element is removed before
             ' the call.
-            Call f(HelperFunctions.DropFirstElemet(xi.To21Components), P, T, delta_P, d_or_20, d_pi_20, expan_or_20, expan_pi_20, Tappings, Check, _Res18, xp_conv21, Orifice_ErrNo)
+            Call vOrifice(HelperFunctions.DropFirstElemet(xi.To21Components), P, T, delta_P, d_or_20, d_pi_20, expan_or_20, expan_pi_20, Tappings, Check, _Res18, xp_conv21, Orifice_ErrNo)
         Else
             ' Licence refused: the native call is skipped, results stay zero and 10 is reported
             ' for every property.
