@@ -128,13 +128,13 @@ Partial Public Class GasCalcFunctions
                         Loop
 
                         If (hasChanged) Then
-                            For Each strTmp As String In functionNamesConverter.Keys
+                            For Each oldName As String In functionNamesConverter.Keys
                                 ' The "(" limits the match to a call, but Replace then changes
                                 ' every occurrence of the matched text, whatever follows it.
-                                Dim indexOldFunciton As Integer = sFormula.IndexOf(strTmp & "(", 0, StringComparison.OrdinalIgnoreCase)
+                                Dim indexOldFunciton As Integer = sFormula.IndexOf(oldName & "(", 0, StringComparison.OrdinalIgnoreCase)
                                 If (indexOldFunciton > 0) Then
-                                    Dim oldFunction As String = sFormula.Substring(indexOldFunciton, strTmp.Length)
-                                    sFormula = sFormula.Replace(oldFunction, functionNamesConverter(strTmp))
+                                    Dim oldFunction As String = sFormula.Substring(indexOldFunciton, oldName.Length)
+                                    sFormula = sFormula.Replace(oldFunction, functionNamesConverter(oldName))
                                 End If
                             Next
 
@@ -216,13 +216,13 @@ Partial Public Class GasCalcFunctions
         End Function
 
         Public Overrides Function Equals(obj As Object) As Boolean
-            Dim meRef As MyExcelRange = TryCast(obj, MyExcelRange)
+            Dim other As MyExcelRange = TryCast(obj, MyExcelRange)
 
-            If meRef Is Nothing Then Return False
-            If meRef._Range.Row <> Me._Range.Row Then Return False
-            If meRef._Range.Rows.Count <> Me._Range.Rows.Count Then Return False
-            If meRef._Range.Column <> Me._Range.Column Then Return False
-            If meRef._Range.Columns.Count <> Me._Range.Columns.Count Then Return False
+            If other Is Nothing Then Return False
+            If other._Range.Row <> Me._Range.Row Then Return False
+            If other._Range.Rows.Count <> Me._Range.Rows.Count Then Return False
+            If other._Range.Column <> Me._Range.Column Then Return False
+            If other._Range.Columns.Count <> Me._Range.Columns.Count Then Return False
 
             Return True
         End Function
