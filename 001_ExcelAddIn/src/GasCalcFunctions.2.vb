@@ -80,14 +80,11 @@ Partial Public Class GasCalcFunctions
         Try
             Dim newValues As New List(Of MyExcelRange)
             Dim errorValues As New List(Of MyExcelRange)
-            Dim wBookSheets As NetOffice.ExcelApi.Sheets = wBook.Worksheets
-            For Each ws As NetOffice.ExcelApi.Worksheet In wBookSheets
+            For Each ws As NetOffice.ExcelApi.Worksheet In wBook.Worksheets
                 currentWorksheetName = ws.Name
                 ' Sheets with one used cell or fewer are skipped.
                 If ws.UsedRange.Count > 1 Then
-                    Dim wScells As NetOffice.ExcelApi.Range = New NetOffice.ExcelApi.Range()
                     Dim hasArray As Boolean
-                    Dim rngFormel As NetOffice.ExcelApi.Range = New NetOffice.ExcelApi.Range()
 
                     For Each cellText As NetOffice.ExcelApi.Range In ws.Cells.SpecialCells(NetOffice.ExcelApi.Enums.XlCellType.xlCellTypeFormulas)
                         Dim sFormula As String = ""
@@ -113,7 +110,6 @@ Partial Public Class GasCalcFunctions
                                 End If
                             End If
 
-                            Dim strFullFormel As String = CStr(cellText.Formula)
                             ' Searches backwards from the match for the quote that opens the
                             ' workbook reference. For example, "=A1+'GasCalc.xla'!MN_s(B2)"
                             ' becomes "=A1+MN_s(B2)".
@@ -147,7 +143,7 @@ Partial Public Class GasCalcFunctions
 
                             Dim rngFormel2 = cellText
                             If (hasArray) Then
-                                rngFormel2 = CType(cellText.CurrentArray, NetOffice.ExcelApi.Range)
+                                rngFormel2 = cellText.CurrentArray
                             End If
 
                             Dim myRange As New MyExcelRange(rngFormel2)
@@ -208,11 +204,9 @@ Partial Public Class GasCalcFunctions
         End Sub
 
         Public Overrides Function GetHashCode() As Integer
-            Dim hash As Integer
             ' Packs position and size into one integer. For example, Row 2, 1 row, Column 3, 1
             ' column gives (2<<24)|(1<<16)|(3<<8)|1.
-            hash = (_Range.Row << 24) Or (_Range.Rows.Count << 16) Or (_Range.Column << 8) Or (_Range.Columns.Count)
-            Return hash
+            Return (_Range.Row << 24) Or (_Range.Rows.Count << 16) Or (_Range.Column << 8) Or (_Range.Columns.Count)
         End Function
 
         Public Overrides Function Equals(obj As Object) As Boolean

@@ -147,10 +147,6 @@ Namespace NetOffice.ExcelApi
         Private ReadOnly _Areas As Area()
         Private ReadOnly _CountOf As Unit
 
-        Public Sub New()
-            _Areas = {}
-        End Sub
-
         Friend Sub New(worksheet As Worksheet, areas As Area())
             Me.New(worksheet, areas, Unit.Cells)
         End Sub
