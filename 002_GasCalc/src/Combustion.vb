@@ -137,67 +137,67 @@ Friend Class Combustion
     '### Properties for the Exhaust-Worksheet
     ReadOnly Property xN2_dry Implements ICombustion.xN2_dry
         Get
-            Return ErrorMessage.MessageToCell(_x58_dry(2), Exhaust_ErrNo)
+            Return ErrorMessage.MessageToCell(_x58_dry(GasComponent.N2), Exhaust_ErrNo)
         End Get
     End Property
     ReadOnly Property xN2_hum Implements ICombustion.xN2_hum
         Get
-            Return ErrorMessage.MessageToCell(_x58_hum(2), Exhaust_ErrNo)
+            Return ErrorMessage.MessageToCell(_x58_hum(GasComponent.N2), Exhaust_ErrNo)
         End Get
     End Property
 
     ReadOnly Property xCO2_dry Implements ICombustion.xCO2_dry
         Get
-            Return ErrorMessage.MessageToCell(_x58_dry(3), Exhaust_ErrNo)
+            Return ErrorMessage.MessageToCell(_x58_dry(GasComponent.CO2), Exhaust_ErrNo)
         End Get
     End Property
 
     ReadOnly Property xCO2_hum Implements ICombustion.xCO2_hum
         Get
-            Return ErrorMessage.MessageToCell(_x58_hum(3), Exhaust_ErrNo)
+            Return ErrorMessage.MessageToCell(_x58_hum(GasComponent.CO2), Exhaust_ErrNo)
         End Get
     End Property
 
     ReadOnly Property xAr_dry Implements ICombustion.xAr_dry
         Get
-            Return ErrorMessage.MessageToCell(_x58_dry(16), Exhaust_ErrNo)
+            Return ErrorMessage.MessageToCell(_x58_dry(GasComponent.Ar), Exhaust_ErrNo)
         End Get
     End Property
 
     ReadOnly Property xAr_hum Implements ICombustion.xAr_hum
         Get
-            Return ErrorMessage.MessageToCell(_x58_hum(16), Exhaust_ErrNo)
+            Return ErrorMessage.MessageToCell(_x58_hum(GasComponent.Ar), Exhaust_ErrNo)
         End Get
     End Property
 
 
     ReadOnly Property xO2_dry Implements ICombustion.xO2_dry
         Get
-            Return ErrorMessage.MessageToCell(_x58_dry(18), Exhaust_ErrNo)
+            Return ErrorMessage.MessageToCell(_x58_dry(GasComponent.O2), Exhaust_ErrNo)
         End Get
     End Property
 
     ReadOnly Property xO2_hum Implements ICombustion.xO2_hum
         Get
-            Return ErrorMessage.MessageToCell(_x58_hum(18), Exhaust_ErrNo)
+            Return ErrorMessage.MessageToCell(_x58_hum(GasComponent.O2), Exhaust_ErrNo)
         End Get
     End Property
 
     ReadOnly Property xH2O Implements ICombustion.xH2O
         Get
-            Return ErrorMessage.MessageToCell(_x58_hum(20), Exhaust_ErrNo)
+            Return ErrorMessage.MessageToCell(_x58_hum(GasComponent.H2O), Exhaust_ErrNo)
         End Get
     End Property
 
     ReadOnly Property xSO2_dry Implements ICombustion.xSO2_dry
         Get
-            Return ErrorMessage.MessageToCell(_x58_dry(55), Exhaust_ErrNo)
+            Return ErrorMessage.MessageToCell(_x58_dry(GasComponent.SO2), Exhaust_ErrNo)
         End Get
     End Property
 
     ReadOnly Property xSO2_hum Implements ICombustion.xSO2_hum
         Get
-            Return ErrorMessage.MessageToCell(_x58_hum(55), Exhaust_ErrNo)
+            Return ErrorMessage.MessageToCell(_x58_hum(GasComponent.SO2), Exhaust_ErrNo)
         End Get
     End Property
 
