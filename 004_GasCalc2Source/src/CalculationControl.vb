@@ -277,8 +277,7 @@ Public Class CalculationControl
     End Sub
 
     Private Sub LoadOutputArguments()
-        Dim args = Me.Calculation.OutputArguments
-        Me.dgvOutputArguments.DataSource = args
+        Me.dgvOutputArguments.DataSource = Me.Calculation.OutputArguments
         Me.dgvOutputArgumentsColumnModule.Visible = Me.Calculation.ShowModuleNameInOutputTable
         Me.dgvOutputArguments.Invalidate()
     End Sub

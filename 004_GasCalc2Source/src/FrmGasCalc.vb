@@ -334,13 +334,8 @@ Public Class FrmGasCalc
             If Not clsGasAnalysis.CurrentGas Is Nothing Then
                 Dim currentGasRow As GasAnalysis.GasRow = clsGasAnalysis.CurrentGas
                 If currentGasRow IsNot Nothing Then
-                    Dim gasDeleteMessage As ClsMessage = New ClsMessage(103, CStr(currentGasRow.Gas_Id))
-
-                    Dim resultMessageBox As Integer = gasDeleteMessage.Message()
-
-                    ' 6 is the value of DialogResult.Yes. Any other answer leaves the gas in
-                    ' place.
-                    If resultMessageBox <> 6 Then
+                    ' Any answer other than Yes leaves the gas in place.
+                    If New ClsMessage(103, CStr(currentGasRow.Gas_Id)).Message() <> MsgBoxResult.Yes Then
                         Exit Sub
                     End If
 
