@@ -189,7 +189,7 @@ Public Class MenuTests
     Public Sub EditDialogTakesAnEmptyCellAsZero()
         OpenExample()
         Dim gas = clsGasAnalysis.CurrentAnalysis.Gas(0)
-        Dim methane As Double = clsGasAnalysis.ConvertToGAN(gas).ToArray()(1)
+        Dim methane As Double = clsGasAnalysis.ConvertToGAN(gas).CH4
         Using dialog As New FrmNeuEditCopy(Nothing, New ClsFunktionsUebersicht, gas, True)
             dialog.Show()
             ' The user clears methane's cell; the dialog's cancel then restores the gas.
@@ -197,10 +197,10 @@ Public Class MenuTests
             grid.CurrentCell = grid.Rows(0).Cells(3)
             grid.EditingControl.Text = ""
             grid.EndEdit()
-            Assert.Equal(0.0, clsGasAnalysis.ConvertToGAN(gas).ToArray()(1))
+            Assert.Equal(0.0, clsGasAnalysis.ConvertToGAN(gas).CH4)
             dialog.Close()
         End Using
-        Assert.Equal(methane, clsGasAnalysis.ConvertToGAN(gas).ToArray()(1))
+        Assert.Equal(methane, clsGasAnalysis.ConvertToGAN(gas).CH4)
     End Sub
 
     <Fact>
@@ -212,12 +212,12 @@ Public Class MenuTests
             tree.SelectedNode = tree.Nodes(0)
             tree.SelectedNode = node
             ' The result reaches the new panel only when the disposed one no longer listens.
-            Dim gas = Part(Of GanControl)(Part(Of Panel)(window, "PanelDetails").Controls.OfType(Of CalculationControl)().Single(), "GanControl")
+            Dim outputGas = Part(Of GanControl)(Part(Of Panel)(window, "PanelDetails").Controls.OfType(Of CalculationControl)().Single(), "GanControl")
             Dim until As Date = Date.Now.AddSeconds(30)
-            While gas.Gan Is Nothing AndAlso Date.Now < until
+            While outputGas.Gan Is Nothing AndAlso Date.Now < until
                 Application.DoEvents()
             End While
-            Assert.NotNull(gas.Gan)
+            Assert.NotNull(outputGas.Gan)
         End Using
     End Sub
 
