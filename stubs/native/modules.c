@@ -1,6 +1,6 @@
 /*
  * Stand-in for the maker's native calculation modules (Mod_*.dll), which cannot be had.
- * The entry points that 002_GasCalc declares, with their argument layouts; every module name's
+ * The entry points that GasCalc declares, with their argument layouts; every module name's
  * library holds all of them. Each output is computed from the inputs with the plain textbook
  * correlations of gasmix.c; the numbers are NOT those of the standards the real modules
  * implement. Error codes: 201 composition, 202 pressure, 203 temperature, 204 outside the range

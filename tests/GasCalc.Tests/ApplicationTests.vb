@@ -2,8 +2,8 @@ Imports System.IO
 Imports GasCalc
 
 ''' <summary>
-''' GasCalc.Application and its licence handler as 001 and 004 use them. No key is installed, so the
-''' library runs in its Demo mode.
+''' GasCalc.Application and its licence handler as the add-in and GasCalc2 use them. No key is
+''' installed, so the library runs in its Demo mode.
 ''' </summary>
 Public Class ApplicationTests
     Private ReadOnly App As New GasCalc.Application()
