@@ -158,7 +158,6 @@ Public Class CalculationControl
             Do While Me.layoutInputTable.Controls.Count > 0
                 Me.layoutInputTable.Controls(0).Dispose()
             Loop
-            Me.layoutInputTable.Controls.Clear()
             For Each arg In Me.Calculation.InputArguments
                 Dim ctrl = GetControlForArgument(arg)
                 ctrl.Dock = DockStyle.Fill
