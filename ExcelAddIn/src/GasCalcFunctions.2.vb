@@ -86,7 +86,14 @@ Partial Public Class GasCalcFunctions
                 If ws.UsedRange.Count > 1 Then
                     Dim hasArray As Boolean
 
-                    For Each cellText As NetOffice.ExcelApi.Range In ws.Cells.SpecialCells(NetOffice.ExcelApi.Enums.XlCellType.xlCellTypeFormulas)
+                    ' Excel throws when a sheet holds no formula; such a sheet has nothing to convert.
+                    Dim formulaCells As NetOffice.ExcelApi.Range
+                    Try
+                        formulaCells = ws.Cells.SpecialCells(NetOffice.ExcelApi.Enums.XlCellType.xlCellTypeFormulas)
+                    Catch ex As Exception
+                        Continue For
+                    End Try
+                    For Each cellText As NetOffice.ExcelApi.Range In formulaCells
                         Dim sFormula As String = ""
                         hasArray = False
 

@@ -80,14 +80,16 @@ Public Class AddInTests
     <Fact>
     Public Sub OpeningAWorkbookConvertsTheOldAddInsFormulas()
         Dim workbook As String = Path.GetTempFileName()
-        File.WriteAllLines(workbook, {"Sheet1" & vbTab & "B1" & vbTab & "=2*'C:\GasCalc\GasCalc.xla'!MN_21(A1:A21,0)",
+        ' A sheet of values only comes first; Excel finds no formula cells on it.
+        File.WriteAllLines(workbook, {"Values" & vbTab & "A1" & vbTab & "1", "Values" & vbTab & "A2" & vbTab & "2",
+                                  "Sheet1" & vbTab & "B1" & vbTab & "=2*'C:\GasCalc\GasCalc.xla'!MN_21(A1:A21,0)",
                                   "Sheet1" & vbTab & "C1:C3" & vbTab & "{='GasCalc.xla'!Tprop_DynVis_d(A1:A21,40,280,0)}"})
         Dim sheet As NetOffice.ExcelApi.Worksheet
         Using answer As New System.Windows.Forms.Timer With {.Interval = 100}
             ' Answers the add-in's question and its report as a user would: the default button.
             AddHandler answer.Tick, Sub() System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().FirstOrDefault()?.AcceptButton?.PerformClick()
             answer.Start()
-            sheet = Excel.Workbooks.Open(workbook).Worksheets(1)
+            sheet = Excel.Workbooks.Open(workbook).Worksheets(2)
         End Using
         File.Delete(workbook)
 
