@@ -723,32 +723,31 @@ Class GasProp2016
     ''' <summary>
     ''' The composition converters of IGasProp, computed by the native x58 routines of Mod_Gasprop1995.dll.
     ''' </summary>
-    Public Function X58_vol_x58_mol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_vol_x58_mol
-        Return ConvertX58(AddressOf GasProp1995.vX58_vol_x58_mol, gan, check)
+    Public Function X58_vol_x58_mol(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan Implements IGasProp.X58_vol_x58_mol
+        Return ConvertX58(AddressOf GasProp1995.vX58_vol_x58_mol, gan, check, _ErrNo)
     End Function
-    Public Function X58_mas_x58_mol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_mas_x58_mol
-        Return ConvertX58(AddressOf GasProp1995.vX58_mas_x58_mol, gan, check)
+    Public Function X58_mas_x58_mol(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan Implements IGasProp.X58_mas_x58_mol
+        Return ConvertX58(AddressOf GasProp1995.vX58_mas_x58_mol, gan, check, _ErrNo)
     End Function
-    Public Function X58_mol_x58_vol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_mol_x58_vol
-        Return ConvertX58(AddressOf GasProp1995.vX58_mol_x58_vol, gan, check)
+    Public Function X58_mol_x58_vol(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan Implements IGasProp.X58_mol_x58_vol
+        Return ConvertX58(AddressOf GasProp1995.vX58_mol_x58_vol, gan, check, _ErrNo)
     End Function
-    Public Function X58_mol_c58_vol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_mol_c58_vol
-        Return ConvertX58(AddressOf GasProp1995.vX58_mol_c58_vol, gan, check)
+    Public Function X58_mol_c58_vol(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan Implements IGasProp.X58_mol_c58_vol
+        Return ConvertX58(AddressOf GasProp1995.vX58_mol_c58_vol, gan, check, _ErrNo)
     End Function
-    Public Function X58_mol_x58_mas(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_mol_x58_mas
-        Return ConvertX58(AddressOf GasProp1995.vX58_mol_x58_mas, gan, check)
+    Public Function X58_mol_x58_mas(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan Implements IGasProp.X58_mol_x58_mas
+        Return ConvertX58(AddressOf GasProp1995.vX58_mol_x58_mas, gan, check, _ErrNo)
     End Function
-    Public Function X58_mol_c58_mas(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan Implements IGasProp.X58_mol_c58_mas
-        Return ConvertX58(AddressOf GasProp1995.vX58_mol_c58_mas, gan, check)
+    Public Function X58_mol_c58_mas(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan Implements IGasProp.X58_mol_c58_mas
+        Return ConvertX58(AddressOf GasProp1995.vX58_mol_c58_mas, gan, check, _ErrNo)
     End Function
 
     Private Delegate Sub X58Converter(ByVal x() As Double, ByVal y() As Double, ByRef check As Short, ByRef Err As Short)
 
-    Private Function ConvertX58(converter As X58Converter, ByVal gan As Object, ByVal check As Short) As IGan
+    Private Function ConvertX58(converter As X58Converter, ByVal gan As Object, ByVal check As Short, ByRef err As Short) As IGan
         Dim xi = TryCast(gan, IGan)
         If xi Is Nothing Then Throw New ArgumentException("Gan must be a IGan and not null!", "gan")
         Dim y(57) As Double
-        Dim err As Short
         converter(HelperFunctions.DropFirstElemet(xi.ToArray), y, check, err)
         Return m_Application.CreateGanFromComponents(HelperFunctions.InsertFirstElement(0.0, y))
     End Function

@@ -25,22 +25,22 @@ Public Interface IGasProp
     ''' leave their results in properties.
     ''' </summary>
     <ComVisible(True)>
-    Function X58_vol_x58_mol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan
+    Function X58_vol_x58_mol(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan
 
     <ComVisible(True)>
-    Function X58_mas_x58_mol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan
+    Function X58_mas_x58_mol(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan
 
     <ComVisible(True)>
-    Function X58_mol_x58_vol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan
+    Function X58_mol_x58_vol(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan
 
     <ComVisible(True)>
-    Function X58_mol_c58_vol(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan
+    Function X58_mol_c58_vol(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan
 
     <ComVisible(True)>
-    Function X58_mol_x58_mas(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan
+    Function X58_mol_x58_mas(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan
 
     <ComVisible(True)>
-    Function X58_mol_c58_mas(ByVal gan As Object, ByVal check As Short, ByVal _ErrNo As Short) As IGan
+    Function X58_mol_c58_mas(ByVal gan As Object, ByVal check As Short, ByRef _ErrNo As Short) As IGan
 
     ''' <summary>
     ''' Each result is declared As Object and reaches COM callers as a VARIANT.

@@ -86,6 +86,9 @@ Public Class ModuleTests
         Dim vol As IGan = App.GasProp.X58_mol_x58_vol(North, 0, 0)
         Assert.InRange(vol.Sum, 99.999, 100.001)
         Assert.NotEqual(North.CH4, vol.CH4)
+        Dim errNo As Short
+        App.GasProp.X58_mol_x58_vol(North, 3, errNo)
+        Assert.NotEqual(0S, errNo)
     End Sub
 
     <Fact>
