@@ -33,8 +33,10 @@ Public Class NumericInputControl
     Private Sub txtInput_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput.KeyPress
         ' Control keys such as backspace are never filtered.
         If Char.IsControl(e.KeyChar) = False Then
-            ' Only the current text with the key appended at the end is tested.
-            If Double.TryParse(txtInput.Text & e.KeyChar, System.Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentUICulture, _CurrentValue) = True Then
+            ' The text that the key makes in place of the selection is tested; a "0" after it
+            ' lets the start of a number such as "-" or "1e" through.
+            Dim newText As String = txtInput.Text.Remove(txtInput.SelectionStart, txtInput.SelectionLength).Insert(txtInput.SelectionStart, e.KeyChar)
+            If Double.TryParse(newText, System.Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentUICulture, _CurrentValue) OrElse Double.TryParse(newText & "0", System.Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentUICulture, _CurrentValue) Then
                 e.Handled = False
             Else
                 e.Handled = True
