@@ -25,6 +25,8 @@ Public Class clsGasAnalysis
 		' A fresh analysis is created before reading, so a failed read never leaves the previous
 		' analysis in place.
 		LastLoadedGasAnalysis = New GasAnalysis
+		' No gas of the previous analysis stays current.
+		CurrentGas = Nothing
 		Try
 			LastLoadedGasAnalysis.ReadXml(fileName)
 		Catch ex As Security.SecurityException
@@ -384,6 +386,7 @@ Public Class clsGasAnalysis
 		Next
 
 		If row IsNot Nothing Then
+			If row Is LastGas Then CurrentGas = Nothing
 			row.Delete()
 			' Commits every pending change in the whole analysis, not only this deletion.
 			' HasChanges compares against the file and not row states, so it is unaffected.

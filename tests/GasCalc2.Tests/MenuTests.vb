@@ -229,6 +229,16 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub TheCurrentGasIsOneOfTheOpenAnalysis()
+        OpenExample()
+        clsGasAnalysis.CurrentGas = clsGasAnalysis.CurrentAnalysis.Gas(1)
+        clsGasAnalysis.RemoveGas()
+        Assert.Same(clsGasAnalysis.CurrentAnalysis.Gas(0), clsGasAnalysis.CurrentGas)
+        clsGasAnalysis.ReLoadFile()
+        Assert.Same(clsGasAnalysis.CurrentAnalysis.Gas(0), clsGasAnalysis.CurrentGas)
+    End Sub
+
+    <Fact>
     Public Sub UnitsConvertTheShownCalculation()
         Using window = ShowMainWindow()
             Dim node = Part(Of TreeView)(window, "TreeView1").Nodes(1).Nodes.OfType(Of CalculationTreeNode)().First(Function(n) TypeOf n.Calculation Is HeaterCalculation)
@@ -260,6 +270,11 @@ Public Class MenuTests
             box.Text = "x"
             form.SelectNextControl(box, True, True, True, True)
             Assert.True(box.Focused)
+            ' A minus typed over the selected text starts a negative number.
+            box.SelectAll()
+            Dim minus As New KeyPressEventArgs("-"c)
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {minus})
+            Assert.False(minus.Handled)
             box.Text = "5"
             form.SelectNextControl(box, True, True, True, True)
             Assert.True(other.Focused)
